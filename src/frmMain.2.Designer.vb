@@ -1,0 +1,56 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents picSubReg00 As System.Windows.Forms.PictureBox
+    Friend WithEvents tmrSignal As System.Windows.Forms.Timer
+    Friend WithEvents nudSignalsFrom As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudIntervalPause As System.Windows.Forms.NumericUpDown
+    Friend WithEvents tmrColorDuration1 As System.Windows.Forms.Timer
+    Friend WithEvents cmdStart As System.Windows.Forms.Button
+    Friend WithEvents nudMinutesFrom As System.Windows.Forms.NumericUpDown
+    Friend WithEvents fraCount As System.Windows.Forms.GroupBox
+    Friend WithEvents rbMinutes As System.Windows.Forms.RadioButton
+    Friend WithEvents rbSignals As System.Windows.Forms.RadioButton
+    Friend WithEvents fraInterval As System.Windows.Forms.GroupBox
+    Friend WithEvents nudIntervalSignal As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblSignal As System.Windows.Forms.Label
+    Friend WithEvents lblPause As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ssStatus As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblRemainMinutes As System.Windows.Forms.Label
+    Friend WithEvents lblRemainSignals As System.Windows.Forms.Label
+    Friend WithEvents fraRemain As System.Windows.Forms.GroupBox
+    Friend WithEvents fraSignal As System.Windows.Forms.GroupBox
+    Friend WithEvents chkColor1 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnColor1 As System.Windows.Forms.Button
+    Friend WithEvents nudSndDelFrom1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkSound1 As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdStop As System.Windows.Forms.Button
+    Friend WithEvents lblCopyRight As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cdColor As System.Windows.Forms.ColorDialog
+    Friend WithEvents lblLink As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents nudClrDurFrom1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblSignalDuration As System.Windows.Forms.Label
+    Friend WithEvents tmrSoundDelay1 As System.Windows.Forms.Timer
+    Friend WithEvents tmrSignalStop As System.Windows.Forms.Timer
+    Friend WithEvents btnWindowColor As System.Windows.Forms.Button
+    Friend WithEvents nudSeriesFrom As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblRemainSeries As System.Windows.Forms.Label
+    Friend WithEvents nudSndDelFrom2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkSound2 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblDelay As System.Windows.Forms.Label
+    Friend WithEvents tmrSoundDelay2 As System.Windows.Forms.Timer
+    Friend WithEvents btnSound1 As System.Windows.Forms.Button
+    Friend WithEvents btnSound2 As System.Windows.Forms.Button
+    Friend WithEvents ofdGetFileName As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents fraRemainSeries As System.Windows.Forms.GroupBox
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudClrDurFrom2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents btnColor2 As System.Windows.Forms.Button
+    Friend WithEvents chkColor2 As System.Windows.Forms.CheckBox
+End Class

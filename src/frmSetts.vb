@@ -1,0 +1,98 @@
+''' <summary>
+''' Dialog that edits four sound names; each choice is written to the "Settings" section as soon as
+''' it is picked, with no OK or Cancel step.
+''' </summary>
+Public Class frmSetts
+    Dim mbLoad As Boolean = False
+
+    Private Sub frmSetts_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        mbLoad = True
+        With btnSound1
+            ' Tag holds the bare name without folder or extension; the second argument is the
+            ' default used when the key is absent.
+            .Tag = GetINI("Sound1FileName", "Connect", "Settings")
+            .Text = .Tag + ".wav"
+        End With
+        With btnSound2
+            .Tag = GetINI("Sound2FileName", "AuthDeny", "Settings")
+            .Text = .Tag + ".wav"
+        End With
+        With btnSoundSer
+            .Tag = GetINI("SoundSerFileName", "Drumroll", "Settings")
+            .Text = .Tag + ".wav"
+        End With
+        With btnSoundEnd
+            .Tag = GetINI("SoundEndFileName", "Otboi", "Settings")
+            .Text = .Tag + ".wav"
+        End With
+        mbLoad = False
+    End Sub
+
+    Private Sub btnSound1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSound1.Click
+        ' The picker starts from the name held by frmMain, not this dialog's tag.
+        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", frmMain.btnSound1.Tag, gsSoundsPath)
+        ' An empty result leaves the tag, the text and the settings unchanged.
+        If sFile.Length = 0 Then Exit Sub
+        btnSound1.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
+        ' Only sounds 1 and 2 are copied to frmMain's buttons; the other two are kept only here
+        ' and in settings.
+        frmMain.btnSound1.Tag = btnSound1.Tag
+        btnSound1.Text = sFile
+        SetINI("Sound1FileName", btnSound1.Tag, "Settings")
+    End Sub
+
+    Private Sub btnSound2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSound2.Click
+        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", frmMain.btnSound2.Tag, gsSoundsPath)
+        If sFile.Length = 0 Then Exit Sub
+        btnSound2.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
+        frmMain.btnSound2.Tag = btnSound2.Tag
+        btnSound2.Text = sFile
+        SetINI("Sound2FileName", btnSound2.Tag, "Settings")
+    End Sub
+
+    Private Sub btnSoundSer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSoundSer.Click
+        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", btnSoundSer.Tag, gsSoundsPath)
+        If sFile.Length = 0 Then Exit Sub
+        btnSoundSer.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
+        btnSoundSer.Text = sFile
+        SetINI("SoundSerFileName", btnSoundSer.Tag, "Settings")
+    End Sub
+
+    Private Sub btnSoundEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSoundEnd.Click
+        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", btnSoundEnd.Tag, gsSoundsPath)
+        If sFile.Length = 0 Then Exit Sub
+        btnSoundEnd.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
+        btnSoundEnd.Text = sFile
+        SetINI("SoundEndFileName", btnSoundEnd.Tag, "Settings")
+    End Sub
+
+    Private Sub cmdActSnd1Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSnd1Play.Click
+        If SoundPlay(btnSound1.Tag) Then Exit Sub
+    End Sub
+
+    Private Sub cmdActSnd2Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSnd2Play.Click
+        If SoundPlay(btnSound2.Tag) Then Exit Sub
+    End Sub
+
+    Private Sub cmdActSndSerPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSndSerPlay.Click
+        If SoundPlay(btnSoundSer.Tag) Then Exit Sub
+    End Sub
+
+    Private Sub cmdActSndEndPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSndEndPlay.Click
+        If SoundPlay(btnSoundEnd.Tag) Then Exit Sub
+    End Sub
+
+    ''' <summary>
+    ''' The path is rebuilt as gsSoundsPath + name + ".wav", so "Otboi" plays Otboi.wav from that
+    ''' folder. Background mode returns before playback ends; any exception is swallowed and gives
+    ''' False.
+    ''' </summary>
+    Private Function SoundPlay(ByVal fnPlay As String) As Boolean
+        Try
+            My.Computer.Audio.Play(System.IO.Path.Combine(gsSoundsPath, fnPlay + ".wav"), AudioPlayMode.Background)
+            Return True
+        Catch ex As Exception
+        End Try
+        Return False
+    End Function
+End Class
