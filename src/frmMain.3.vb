@@ -549,7 +549,7 @@ Partial Public Class frmMain
         If files Is Nothing Then Return ""
         If files.Length = 0 Then Return ""
 
-        Dim fnSegment As String = "\" & fn & fnSuff
+        Dim fnSegment As String = System.IO.Path.DirectorySeparatorChar & fn & fnSuff
         For Each f As String In files
             ' A full path never has the segment at index 0, so > 0 finds any match. Without a
             ' suffix match the first file found is used.
