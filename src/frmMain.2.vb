@@ -65,7 +65,8 @@ Partial Public Class frmMain
         End Try
         If cbVar.Text.Length = 0 Then
             Try
-                cbVar.Text = nudVarFrom.Value.ToString
+                cbVar.Text = GetINI(KEY_LAST_VAR, nudVarFrom.Value.ToString, SETTINGS)
+                If cbVar.Text.Length = 0 Then cbVar.Text = nudVarFrom.Value.ToString
             Catch ex As Exception
                 cbVar.Text = "1"
             End Try

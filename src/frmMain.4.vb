@@ -87,7 +87,7 @@ Partial Public Class frmMain
                         ' WaitToComplete blocks the UI thread until the file ends. The
                         ' end-of-exercise message stays on screen for the whole sound, and the
                         ' variant switch below happens only afterwards.
-                        My.Computer.Audio.Play(gsSoundsPath & "\Otboi.wav", AudioPlayMode.WaitToComplete)
+                        My.Computer.Audio.Play(gsSoundsPath & "\" & GetINI(KEY_SOUND_END_FILE_NAME, SOUND_END_DEF, SETTINGS) & EXT_WAV, AudioPlayMode.WaitToComplete)
                     Catch exp1 As Exception
                         SystemSpeakerStopPlay()
                     End Try
@@ -117,7 +117,7 @@ Partial Public Class frmMain
                     SystemSpeakerSeriesPlay()
                 Case "ActSpk"
                     Try
-                        My.Computer.Audio.Play(gsSoundsPath & "\Drumroll.wav", AudioPlayMode.WaitToComplete)
+                        My.Computer.Audio.Play(gsSoundsPath & "\" & GetINI(KEY_SOUND_SER_FILE_NAME, SOUND_SER_DEF, SETTINGS) & EXT_WAV, AudioPlayMode.WaitToComplete)
                     Catch exp1 As Exception
                         SystemSpeakerSeriesPlay()
                     End Try

@@ -34,8 +34,8 @@ Public Class frmSetts
         ' An empty result leaves the tag, the text and the settings unchanged.
         If sFile.Length = 0 Then Exit Sub
         btnSound1.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
-        ' Only sounds 1 and 2 are copied to frmMain's buttons; the other two are kept only here
-        ' and in settings.
+        ' Only sounds 1 and 2 are copied to frmMain's buttons; the other two are read from the
+        ' settings at each end of a series or of the exercise.
         frmMain.btnSound1.Tag = btnSound1.Tag
         btnSound1.Text = sFile
         SetINI("Sound1FileName", btnSound1.Tag, "Settings")
