@@ -59,10 +59,22 @@ Friend Module UI
         End Get
     End Property
 
+    Function Ini() As String
+        Return IO.File.ReadAllText(IniPath)
+    End Function
+
     ''' <summary>Closes the program's windows and starts the main window anew from this INI text.</summary>
-    Function Start(Optional ini As String = "") As frmMain
+    Function Start(Optional text As String = "") As frmMain
         Quit()
-        IO.File.WriteAllText(IniPath, ini)
+        IO.File.WriteAllText(IniPath, text)
+        Return Restart()
+    End Function
+
+    ''' <summary>Starts the main window anew from the INI file as it stands.</summary>
+    Function Restart() As frmMain
+        Quit()
+        ' As in a new process: no settings file is known before Load names it.
+        Global.LanneRa.modCommon.gffnINI = ""
         Dim f = Global.LanneRa.My.MyProject.Forms.frmMain
         f.Show()
         Pump(100)
@@ -75,17 +87,24 @@ Friend Module UI
         Global.LanneRa.My.MyProject.Forms.frmMain = Nothing
     End Sub
 
-    Function Ini() As String
-        Return IO.File.ReadAllText(IniPath)
-    End Function
+    Private Const ANY As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     ''' <summary>Reads a private field or calls a private method of the form.</summary>
     Function Priv(o As Object, name As String, ParamArray args() As Object) As Object
-        Const ANY = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
         Dim m = o.GetType().GetMethod(name, ANY)
         If m IsNot Nothing Then Return m.Invoke(o, args)
         Return o.GetType().GetField(name, ANY).GetValue(o)
     End Function
+
+    Sub SetPriv(o As Object, name As String, value As Object)
+        o.GetType().GetField(name, ANY).SetValue(o, value)
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's action would, e.g. "OnDoubleClick".</summary>
+    Sub Raise(c As Control, onEvent As String)
+        GetType(Control).GetMethod(onEvent, ANY, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs the step, which answers it as a person would, once the next modal window is open.</summary>
     Sub WhenModal(stepAction As Action(Of Form))
         Dim before = Application.OpenForms.Cast(Of Form).ToList()
