@@ -117,8 +117,7 @@ int GetPrivateProfileStringA(const char *section, const char *key, const char *d
     return chars;
 }
 
-int WritePrivateProfileStringA(const char *section, const char *key, const char *value,
-                               const char *file)
+static int write_value(const char *section, const char *key, const char *value, const char *file)
 {
     if (!file || !*file || !section || !key) return 0;
     char *path = unix_path(file);
@@ -148,4 +147,15 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
     fclose(f);
     free(b.text);
     return 1;
+}
+
+/* Mono copies each VB string argument back after the call, decoding as many bytes as the string
+ * has characters: a value with Cyrillic letters ("Л") would be cut mid-character and throw. The
+ * value is not read again by the program, so its buffer is cleared once it has been written. */
+int WritePrivateProfileStringA(const char *section, const char *key, char *value,
+                               const char *file)
+{
+    int written = write_value(section, key, value, file);
+    if (value) memset(value, 0, strlen(value));
+    return written;
 }

@@ -28,10 +28,12 @@ Friend Module UI
         Using done As New ManualResetEventSlim
             Work.Add(Sub()
                          Try
+                             StepError = Nothing
                              body()
                          Catch ex As Exception
                              err = ex
                          End Try
+                         If StepError IsNot Nothing Then err = StepError
                          done.Set()
                      End Sub)
             done.Wait()
@@ -105,6 +107,8 @@ Friend Module UI
         GetType(Control).GetMethod(onEvent, ANY, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    Private StepError As Exception
+
     ''' <summary>Runs the step, which answers it as a person would, once the next modal window is open.</summary>
     Sub WhenModal(stepAction As Action(Of Form))
         Dim before = Application.OpenForms.Cast(Of Form).ToList()
@@ -113,7 +117,12 @@ Friend Module UI
                                Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not before.Contains(x))
                                If f Is Nothing Then Return
                                t.Dispose()
-                               stepAction(f)
+                               Try
+                                   stepAction(f)
+                               Catch ex As Exception
+                                   StepError = ex
+                                   f.Close()
+                               End Try
                            End Sub
         t.Start()
     End Sub
@@ -125,6 +134,8 @@ Friend Module UI
     ''' <summary>Answers the next file dialog: types the file name and presses Open.</summary>
     Sub PickFile(name As String)
         WhenModal(Sub(d)
+                      ' As a person would, let the dialog finish listing the folder (Mono's thumbnails).
+                      Pump(500)
                       d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = name
                       Press(d, "Open")
                   End Sub)

@@ -7,7 +7,7 @@ dotnet build "$root/tests/LanneRa.Tests.vbproj" -nologo -v q || exit 1
 cd "$root/tests/bin/Debug/net48" || exit 1
 log=$(mktemp)
 LANG=ru_RU.UTF-8 MONO_IOMAP=all ALSA_CONFIG_PATH=/usr/share/alsa/alsa.conf:$root/stubs/asound.conf \
-    xvfb-run -a -s "-screen 0 1280x1024x24" bash -c 'openbox & sleep 1; exec mono xunit.console.exe LanneRa.Tests.dll -noshadow "$@"' - "$@" 2>&1 |
+    xvfb-run -a -s "-screen 0 1280x1024x24" bash -c 'openbox & sleep 1; exec timeout 900 mono xunit.console.exe LanneRa.Tests.dll -noshadow "$@"' - "$@" 2>&1 |
     grep -v "Gtk-WARNING\|fallback 'C' locale" | tee "$log"
 status=${PIPESTATUS[0]}
 # The runner's summary as one closing line: "N passed, N failed".
