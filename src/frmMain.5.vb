@@ -538,11 +538,11 @@ Partial Public Class frmMain
             ' Only a user click counts a series here. The automatic restart from cmdStop passes
             ' Nothing because cmdStop has already decremented, so each series is counted once.
             If Not sender Is Nothing Then
-                miRemainSeries -= 1
-
                 If chkContinueExercises.Checked Then
                     cbVar.Text = nudVarFrom.Value.ToString()
                 End If
+                ' Counted after the variant switch, whose reload sets the series count anew.
+                miRemainSeries -= 1
             End If
             ' Stored intervals are in milliseconds, e.g. 1500 → "1.5". miNextSignal must be a
             ' valid column of miArrIntervals.

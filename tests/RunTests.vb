@@ -42,4 +42,45 @@ Public Class RunTests
                    Assert.False(f.tmrSignal.Enabled)
                End Sub)
     End Sub
+
+    <Fact>
+    Sub Run_SignalLightsBothColoursAndPlaysSound1()
+        UI.Run(Sub()
+                   UI.Wav("TestSound", 16000)
+                   Dim f = UI.Start(FAST & "SignalFlash=1" & vbCrLf & "SignalSize=" & vbCrLf & "ColorSignal2=1" & vbCrLf &
+                                    "SignalColor2=-65536" & vbCrLf & "[Settings]" & vbCrLf & "Sound1FileName=TestSound" & vbCrLf)
+                   IO.File.Delete(UI.RAW)
+                   f.cmdStart.PerformClick()
+                   Dim lit = Function(c As Color) f.tlpRegsSignal.Controls.OfType(Of PictureBox).Any(Function(p) p.BackColor.ToArgb() = c.ToArgb())
+                   Assert.True(UI.WaitFor(Function() lit(Color.White)))
+                   Assert.True(UI.WaitFor(Function() lit(Color.Red)))
+                   Assert.True(UI.WaitFor(Function() Not lit(Color.White) AndAlso Not lit(Color.Red)))
+                   Assert.True(UI.WaitFor(Function() IO.File.Exists(UI.RAW) AndAlso New IO.FileInfo(UI.RAW).Length >= 16000))
+                   f.cmdStop.PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>Job 10: with "Продолжать упражн." a start goes to VarFrom, and the end of an exercise loads the next.</summary>
+    <Fact>
+    Sub Run_ContinueExercisesStartsAtVarFromAndGoesOn()
+        UI.Run(Sub()
+                   Dim f = UI.Start(FAST.Replace("Variant1", "Variant2").
+                                    Replace("SeriesCountFrom=2", "SeriesCountFrom=1").Replace("SeriesCountTo=2", "SeriesCountTo=1") &
+                                    "SizeFrom=55" & vbCrLf & "[Settings]" & vbCrLf & "ContinueExercises=1" & vbCrLf & "VarFrom=2" & vbCrLf &
+                                    "VarTo=2" & vbCrLf & "LastVariant=1" & vbCrLf)
+                   Dim seen As New List(Of String)
+                   AddHandler f.lblEnd.TextChanged, Sub() seen.Add(f.lblEnd.Text)
+                   Assert.Equal("1", f.cbVar.Text)
+                   f.cmdStart.PerformClick()
+                   Assert.Equal("2", f.cbVar.Text)
+                   Assert.Equal(55D, f.nudSizeFrom.Value)
+                   Assert.True(UI.WaitFor(Function() f.lblRemainSignals.Text = "1 сигнал"))
+                   Assert.Equal("Последняя серия", f.lblRemainSeries.Text)
+                   Assert.True(UI.WaitFor(Function() seen.Contains("Конец упражнения")))
+                   Assert.DoesNotContain("Конец серии", seen)
+                   Assert.True(UI.WaitFor(Function() f.tmrSignal.Enabled))
+                   Assert.Equal("&Пауза", f.cmdStart.Text)
+                   f.cmdStop.PerformClick()
+               End Sub)
+    End Sub
 End Class

@@ -1,37 +1,41 @@
 ''' <summary>Jobs 2, 6 and 12: sounds through the stand-in sound card (stubs/asound.conf).</summary>
 Public Class SoundTests
-    Const RAW As String = "/tmp/LanneRa-sound.raw"
-
-    ''' <summary>Writes a silent wav of its own length, so the played data tells which file it was.</summary>
-    Private Function Wav(name As String, samples As Integer) As String
-        Dim path = IO.Path.Combine(Application.StartupPath, "Звуки", name & ".wav")
-        Using w As New IO.BinaryWriter(IO.File.Create(path))
-            w.Write("RIFF".ToCharArray()) : w.Write(36 + samples * 2) : w.Write("WAVEfmt ".ToCharArray())
-            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(16000)
-            w.Write(CShort(2)) : w.Write(CShort(16)) : w.Write("data".ToCharArray()) : w.Write(samples * 2)
-            w.Write(New Byte(samples * 2 - 1) {})
-        End Using
-        Return path
-    End Function
-
+    ''' <summary>Job 12: the dialog shows the four sounds, saves a choice in Settings and previews it.</summary>
     <Fact>
-    Sub SeriesEnd_PlaysTheSeriesSoundChosenInTheDialog()
+    Sub SoundSettings_ShowChooseAndPreview()
         UI.Run(Sub()
-                   Wav("TestSeries", 16000)
-                   Dim f = UI.Start(RunTests.FAST & "SoundSignal1=" & vbCrLf)
+                   UI.Wav("TestSeries", 16000)
+                   Dim f = UI.Start()
                    UI.WhenModal(Sub(dlg)
+                                    Dim d = DirectCast(dlg, frmSetts)
+                                    Assert.Equal({"Connect.wav", "AuthDeny.wav", "Drumroll.wav", "Otboi.wav"},
+                                                 {d.btnSound1.Text, d.btnSound2.Text, d.btnSoundSer.Text, d.btnSoundEnd.Text})
+                                    Assert.NotNull(d.cmdActSndSerPlay.Image)
                                     UI.PickFile("TestSeries.wav")
-                                    DirectCast(dlg, frmSetts).btnSoundSer.PerformClick()
-                                    dlg.Close()
+                                    d.btnSoundSer.PerformClick()
+                                    Assert.Equal("TestSeries.wav", d.btnSoundSer.Text)
+                                    IO.File.Delete(UI.RAW)
+                                    d.cmdActSndSerPlay.PerformClick()
+                                    Assert.True(UI.WaitFor(Function() IO.File.Exists(UI.RAW) AndAlso New IO.FileInfo(UI.RAW).Length >= 16000))
+                                    d.Close()
                                 End Sub)
                    f.mnuSetts.PerformClick()
-                   Assert.Contains("SoundSerFileName=TestSeries", UI.Ini())
-                   IO.File.Delete(RAW)
+                   Assert.Matches("\[Settings\]\r\n(.*\r\n)*SoundSerFileName=TestSeries\r\n", UI.Ini())
+               End Sub)
+    End Sub
+
+    ''' <summary>Jobs 2 and 6: with speakers, a series end plays the series sound from the settings and goes on.</summary>
+    <Fact>
+    Sub SeriesEnd_PlaysTheChosenSeriesSoundAndGoesOn()
+        UI.Run(Sub()
+                   UI.Wav("TestSeries", 16000)
+                   Dim f = UI.Start(RunTests.FAST & "SoundSignal1=" & vbCrLf & "[Settings]" & vbCrLf & "SoundSerFileName=TestSeries" & vbCrLf)
+                   IO.File.Delete(UI.RAW)
                    f.cmdStart.PerformClick()
                    Assert.True(UI.WaitFor(Function() f.lblRemainSeries.Text = "Последняя серия"))
                    ' Two seconds of sound, far more than the default Drumroll.wav holds, and more than the
                    ' card's half-second buffer, so most of it has reached the file already.
-                   Assert.InRange(New IO.FileInfo(RAW).Length, 16000L, 32000L)
+                   Assert.InRange(New IO.FileInfo(UI.RAW).Length, 16000L, 32000L)
                    Assert.True(f.tmrSignal.Enabled)
                End Sub)
     End Sub

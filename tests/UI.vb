@@ -61,6 +61,20 @@ Friend Module UI
         End Get
     End Property
 
+    ''' <summary>What the stand-in sound card (stubs/asound.conf) writes.</summary>
+    Public Const RAW As String = "/tmp/LanneRa-sound.raw"
+
+    ''' <summary>Writes a silent wav of its own length into Звуки, so the played data tells which file it was.</summary>
+    Sub Wav(name As String, samples As Integer)
+        Dim path = IO.Path.Combine(Application.StartupPath, "Звуки", name & ".wav")
+        Using w As New IO.BinaryWriter(IO.File.Create(path))
+            w.Write("RIFF".ToCharArray()) : w.Write(36 + samples * 2) : w.Write("WAVEfmt ".ToCharArray())
+            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(16000)
+            w.Write(CShort(2)) : w.Write(CShort(16)) : w.Write("data".ToCharArray()) : w.Write(samples * 2)
+            w.Write(New Byte(samples * 2 - 1) {})
+        End Using
+    End Sub
+
     Function Ini() As String
         Return IO.File.ReadAllText(IniPath)
     End Function

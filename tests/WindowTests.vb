@@ -38,6 +38,17 @@ Public Class WindowTests
                    Assert.InRange(s.lblClrDel1.Width, s.lblSignalVar.Width \ 4 - 1, s.lblSignalVar.Width \ 4 + 1)
                    f.mnuhowSignal.PerformClick()
                    Assert.False(s.Visible)
+                   ' Live during a run: the signal bar shows the interval just drawn, not the 1.5 s of the scale.
+                   f.Close()
+                   f = UI.Start(RunTests.FAST.Replace("IntervalSignal=0", "IntervalSignal=1"))
+                   f.mnuhowSignal.PerformClick()
+                   s = Global.LanneRa.My.MyProject.Forms.frmSignal
+                   Assert.Equal("1,50", s.lblSignal.Text)
+                   f.cmdStart.PerformClick()
+                   Assert.True(UI.WaitFor(Function() f.lblRemainSignals.Text = "1 сигнал"))
+                   Assert.Equal(Format(f.tmrSignal.Interval * 0.001D, "0.00"), s.lblSignal.Text)
+                   Assert.NotEqual("1,50", s.lblSignal.Text)
+                   f.cmdStop.PerformClick()
                End Sub)
     End Sub
 
