@@ -47,7 +47,8 @@ Public Class RunTests
     Sub Run_SignalLightsBothColoursAndPlaysSound1()
         UI.Run(Sub()
                    UI.Wav("TestSound", 16000)
-                   Dim f = UI.Start(FAST & "SignalFlash=1" & vbCrLf & "SignalSize=" & vbCrLf & "ColorSignal2=1" & vbCrLf &
+                   Dim f = UI.Start(FAST.Replace("IntervalSilience=0,5", "IntervalSilience=1") & "SignalFlash=1" & vbCrLf & "SignalSize=" & vbCrLf &
+                                    "ColorSignal2=1" & vbCrLf & "ColorDelayFrom2=0,5" & vbCrLf & "ColorDelayTo2=0,5" & vbCrLf &
                                     "SignalColor2=-65536" & vbCrLf & "[Settings]" & vbCrLf & "Sound1FileName=TestSound" & vbCrLf)
                    IO.File.Delete(UI.RAW)
                    f.cmdStart.PerformClick()
