@@ -389,12 +389,13 @@ Partial Public Class frmMain
             .Refresh()
         End With
         ' lblBetween.Tag holds the end time of the first signal, set by SignalLabelEnd. A gap is
-        ' drawn only if the first signal ended left of where this one starts. When they overlap,
-        ' the label shrinks to 1 px with no text.
+        ' drawn only if the first signal ended in this signal, before this one starts; an end time
+        ' from an earlier signal, or none yet, means they overlap. When they overlap, the label
+        ' shrinks to 1 px with no text.
         If Not lblBetween Is Nothing Then
             iLabelStart_ms = CInt(lblBetween.Tag)
             With lblBetween
-                If .Left < lblDuration.Left Then
+                If iLabelStart_ms >= giSignalStart_ms Then
                     .Width = CInt((iNow_ms - iLabelStart_ms) / gdSignalUnit_ms)
                     .Text = Format((iNow_ms - iLabelStart_ms) * CDec(10 ^ -3), "0.00")
                 Else

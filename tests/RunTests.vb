@@ -48,19 +48,39 @@ Public Class RunTests
         UI.Run(Sub()
                    UI.Wav("TestSound", 16000)
                    Dim f = UI.Start(FAST.Replace("IntervalSilience=0,5", "IntervalSilience=1") & "SignalFlash=1" & vbCrLf & "SignalSize=" & vbCrLf &
-                                    "ColorSignal2=1" & vbCrLf & "ColorDelayFrom2=0,5" & vbCrLf & "ColorDelayTo2=0,5" & vbCrLf &
+                                    "ColorDelayTo1=0" & vbCrLf & "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,8" & vbCrLf &
                                     "SignalColor2=-65536" & vbCrLf & "[Settings]" & vbCrLf & "Sound1FileName=TestSound" & vbCrLf)
+                   f.mnuhowSignal.PerformClick()
+                   Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
                    IO.File.Delete(UI.RAW)
                    f.cmdStart.PerformClick()
                    Dim lit = Function(c As Color) f.tlpRegsSignal.Controls.OfType(Of PictureBox).Any(Function(p) p.BackColor.ToArgb() = c.ToArgb())
                    Assert.True(UI.WaitFor(Function() lit(Color.White)))
                    Assert.True(UI.WaitFor(Function() lit(Color.Red)))
+                   ' Colour 2 starts about 0.4 s after colour 1 ends: the timeline shows the gap.
+                   Assert.True(s.lblBetweenClr.Width > 1 AndAlso s.lblBetweenClr.Text.StartsWith("0,"), s.lblBetweenClr.Text)
                    Assert.True(UI.WaitFor(Function() Not lit(Color.White) AndAlso Not lit(Color.Red)))
                    Assert.True(UI.WaitFor(Function() IO.File.Exists(UI.RAW) AndAlso New IO.FileInfo(UI.RAW).Length >= 16000))
                    f.cmdStop.PerformClick()
                End Sub)
     End Sub
 
+
+    ''' <summary>Job 11: colour 2 starting while colour 1 still shows leaves no gap bar on the live timeline.</summary>
+    <Fact>
+    Sub Run_OverlappingColoursShowNoGap()
+        UI.Run(Sub()
+                   Dim f = UI.Start(FAST & "ColorDelayTo1=0" & vbCrLf & "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,1" & vbCrLf)
+                   f.mnuhowSignal.PerformClick()
+                   Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
+                   f.cmdStart.PerformClick()
+                   Assert.True(UI.WaitFor(Function() f.tmrColorDuration2.Enabled))
+                   Assert.True(f.tmrColorDuration1.Enabled)
+                   Assert.Equal(1, s.lblBetweenClr.Width)
+                   Assert.Equal("", s.lblBetweenClr.Text)
+                   f.cmdStop.PerformClick()
+               End Sub)
+    End Sub
     ''' <summary>Job 10: with "Продолжать упражн." a start goes to VarFrom, and the end of an exercise loads the next.</summary>
     <Fact>
     Sub Run_ContinueExercisesStartsAtVarFromAndGoesOn()
