@@ -51,6 +51,7 @@ Public Class RunTests
                                     "ColorDelayTo1=0" & vbCrLf & "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,8" & vbCrLf &
                                     "SignalColor2=-65536" & vbCrLf & "[Settings]" & vbCrLf & "Sound1FileName=TestSound" & vbCrLf)
                    f.mnuhowSignal.PerformClick()
+                   UI.Pump(500)
                    Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
                    IO.File.Delete(UI.RAW)
                    f.cmdStart.PerformClick()
@@ -72,6 +73,7 @@ Public Class RunTests
         UI.Run(Sub()
                    Dim f = UI.Start(FAST & "ColorDelayTo1=0" & vbCrLf & "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,1" & vbCrLf)
                    f.mnuhowSignal.PerformClick()
+                   UI.Pump(500) ' the window manager places the window; its resize redraws the scale
                    Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
                    f.cmdStart.PerformClick()
                    Assert.True(UI.WaitFor(Function() f.tmrColorDuration2.Enabled))
