@@ -7,6 +7,7 @@
 #include <stdlib.h>
 #include <string.h>
 #include <strings.h>
+#include <sys/stat.h>
 
 typedef struct { char *text; size_t len; } Buffer;
 
@@ -21,6 +22,9 @@ static char *unix_path(const char *file)
 static Buffer load(const char *path)
 {
     Buffer b = { NULL, 0 };
+    struct stat st;
+    /* Only a plain file holds settings: a folder (or nothing) reads as an empty file. */
+    if (stat(path, &st) != 0 || !S_ISREG(st.st_mode)) return b;
     FILE *f = fopen(path, "rb");
     if (!f) return b;
     fseek(f, 0, SEEK_END);
