@@ -71,7 +71,8 @@ Public Class RunTests
     <Fact>
     Sub Run_OverlappingColoursShowNoGap()
         UI.Run(Sub()
-                   Dim f = UI.Start(FAST & "ColorDelayTo1=0" & vbCrLf & "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,1" & vbCrLf)
+                   Dim f = UI.Start(FAST.Replace("IntervalSilience=0,5", "IntervalSilience=1") & "ColorDelayTo1=0" & vbCrLf & "ColorDurationTo1=0,9" & vbCrLf &
+                                    "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,1" & vbCrLf & "SoundSignal1=" & vbCrLf)
                    f.mnuhowSignal.PerformClick()
                    UI.Pump(500) ' the window manager places the window; its resize redraws the scale
                    Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
@@ -83,6 +84,7 @@ Public Class RunTests
                    f.cmdStop.PerformClick()
                End Sub)
     End Sub
+
     ''' <summary>Job 10: with "Продолжать упражн." a start goes to VarFrom, and the end of an exercise loads the next.</summary>
     <Fact>
     Sub Run_ContinueExercisesStartsAtVarFromAndGoesOn()
