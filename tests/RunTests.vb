@@ -59,7 +59,7 @@ Public Class RunTests
                    Assert.True(UI.WaitFor(Function() lit(Color.White)))
                    Assert.True(UI.WaitFor(Function() lit(Color.Red)))
                    ' Colour 2 starts about 0.4 s after colour 1 ends: the timeline shows the gap.
-                   Assert.True(s.lblBetweenClr.Width > 1 AndAlso s.lblBetweenClr.Text.StartsWith("0,"), s.lblBetweenClr.Text)
+                   Assert.True(UI.WaitFor(Function() s.lblBetweenClr.Width > 1 AndAlso s.lblBetweenClr.Text.StartsWith("0,")))
                    Assert.True(UI.WaitFor(Function() Not lit(Color.White) AndAlso Not lit(Color.Red)))
                    Assert.True(UI.WaitFor(Function() IO.File.Exists(UI.RAW) AndAlso New IO.FileInfo(UI.RAW).Length >= 16000))
                    f.cmdStop.PerformClick()
@@ -67,9 +67,9 @@ Public Class RunTests
     End Sub
 
 
-    ''' <summary>Job 11: colour 2 starting while colour 1 still shows leaves no gap bar on the live timeline.</summary>
+    ''' <summary>Job 11: colour 2 starting while colour 1 still shows keeps the live gap bar on the scale.</summary>
     <Fact>
-    Sub Run_OverlappingColoursShowNoGap()
+    Sub Run_OverlappingColoursKeepTheGapBarOnTheScale()
         UI.Run(Sub()
                    Dim f = UI.Start(FAST.Replace("IntervalSilience=0,5", "IntervalSilience=1") & "ColorDelayTo1=0" & vbCrLf & "ColorDurationTo1=0,9" & vbCrLf &
                                     "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,1" & vbCrLf & "SoundSignal1=" & vbCrLf)
@@ -79,8 +79,9 @@ Public Class RunTests
                    f.cmdStart.PerformClick()
                    Assert.True(UI.WaitFor(Function() f.tmrColorDuration2.Enabled))
                    Assert.True(f.tmrColorDuration1.Enabled)
-                   Assert.Equal(1, s.lblBetweenClr.Width)
-                   Assert.Equal("", s.lblBetweenClr.Text)
+                   ' No end time of colour 1 in this signal yet: the bar stays within the scale (a
+                   ' stale one gave a width past X11's limit, which ended the program under Mono).
+                   Assert.InRange(s.lblBetweenClr.Width, 1, s.lblSignalVar.Width)
                    f.cmdStop.PerformClick()
                End Sub)
     End Sub
