@@ -101,10 +101,8 @@ int GetPrivateProfileStringA(const char *section, const char *key, const char *d
         char *path = unix_path(file);
         b = load(path);
         free(path);
-        if (b.text && !find(b.text, section, key, &v, &ve, &line_end, &found)) {
-            v = def ? def : "";
-            ve = v + strlen(v);
-        }
+        /* find sets the value only when it finds the key; else the default stays. */
+        if (b.text) find(b.text, section, key, &v, &ve, &line_end, &found);
     }
     /* Copies whole UTF-8 characters, at most size - 1 bytes, and counts the characters. */
     int n = 0, chars = 0;

@@ -73,7 +73,7 @@ Public Class WindowTests
     Sub Link_AsksTheSystemToOpenTheAuthorsPage()
         UI.Run(Sub()
                    Dim f = UI.Start()
-                   Dim ex = Assert.Throws(Of ComponentModel.Win32Exception)(Sub() f.lblLink.PerformClick())
+                   Assert.Throws(Of ComponentModel.Win32Exception)(Sub() f.lblLink.PerformClick())
                End Sub)
     End Sub
 End Class
