@@ -51,6 +51,7 @@ Partial Public Class frmMain
         End Select
 
         chkContinueExercises.Checked = GetINI(KEY_CONTINUE_EXERCISES, "0", "Settings").Equals("1")
+        btnVarsLER.Text = GetINI(KEY_VARS_LER, "=", "Settings")
         nudVarFrom.Tag = KEY_VAR_FROM
         nudVarTo.Tag = KEY_VAR_TO
         Try
@@ -91,7 +92,6 @@ Partial Public Class frmMain
         btnSignalsLER.Text = GetINI(KEY_SIGNALS_LER, "=", "")
         btnMinutesLER.Text = GetINI(KEY_MINUTES_LER, "=", "")
         btnSeriesLER.Text = GetINI(KEY_SERIES_LER, "=", "")
-        btnVarsLER.Text = GetINI(KEY_VARS_LER, "=", "Settings")
 
         Randomize()
 

@@ -19,6 +19,10 @@ Public Class WindowTests
                    f = UI.Restart()
                    Assert.Equal("3", f.cbVar.Text)
                    Assert.Equal(95D, f.nudSizeTo.Value)
+                   ' Only a saved "=" collapses the variant range to the last variant; "Л" keeps it.
+                   f = UI.Start("[Settings]" & vbCrLf & "ContinueExercises=0" & vbCrLf & "VarFrom=1" & vbCrLf & "VarTo=3" & vbCrLf &
+                                "VarsCountLER=Л" & vbCrLf & "LastVariant=2" & vbCrLf)
+                   Assert.Equal({1D, 3D}, {f.nudVarFrom.Value, f.nudVarTo.Value})
                End Sub)
     End Sub
 
