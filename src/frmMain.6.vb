@@ -189,6 +189,8 @@ Partial Public Class frmMain
                     ReDim miArrIntervals(I_INTERVAL, I_SIGNAL)
                     miArrIntervals(I_INTERVAL, 0) = 0
                     miArrIntervals(I_TIME, 0) = 0
+                    ' Kept when no column passes the total, e.g. with no signal time every gap is the pause.
+                    miNextSignal = I_SIGNAL
                     For I = 1 To I_SIGNAL
                         miArrIntervals(I_INTERVAL, I) = lIntervalPause +
                             lIntervalSignal * Rnd()

@@ -19,6 +19,9 @@ Public Class CountTests
                    Assert.Equal("30 с", f.lblRemainMinutes.Text)
                    f.nudMinutesFrom.Value = 2
                    Assert.Equal("2 мин", f.lblRemainMinutes.Text)
+                   ' With no signal time every gap is the pause: the gaps end exactly at the time.
+                   f.nudIntervalSignal.Value = 0
+                   Assert.Equal("2 мин", f.lblRemainMinutes.Text)
                End Sub)
     End Sub
 
