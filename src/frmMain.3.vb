@@ -490,6 +490,7 @@ Partial Public Class frmMain
                         ffnRight = ImageFullFileName(chkImage.Tag, fnRight)
 
                         If ffnRight.Length > 0 Then
+                            If .Image IsNot Nothing Then .Image.Dispose()
                             .Image = Image.FromFile(ffnRight)
                             ' A shown picture makes the cell square, with width equal to height.
                             .Width = iHeight
@@ -513,6 +514,7 @@ Partial Public Class frmMain
                         ffnLeft = ImageFullFileName(chkImage.Tag, fnLeft)
 
                         If ffnLeft.Length > 0 Then
+                            If .Image IsNot Nothing Then .Image.Dispose()
                             .Image = Image.FromFile(ffnLeft)
                             .Width = iHeight
                         Else
@@ -586,6 +588,7 @@ Partial Public Class frmMain
                                  ByVal ffnImage As String)
 
         With chkSubReg
+            If .BackgroundImage IsNot Nothing Then .BackgroundImage.Dispose()
             If .Checked And chkImage.Checked Then
                 If ffnImage.Length > 0 Then
                     .BackgroundImage = Image.FromFile(ffnImage)

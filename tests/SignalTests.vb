@@ -106,6 +106,10 @@ Public Class SignalTests
                    For Each p In {f.picSubReg10, f.picSubReg11, f.picSubReg12}
                        Assert.False(IsRight(p), p.Name)
                    Next
+                   ' A picture that a signal replaces is released (a disposed image has no size).
+                   Dim shown = f.picSubReg00.Image
+                   Assert.True(UI.WaitFor(Function() f.picSubReg00.Image IsNot shown))
+                   Assert.Throws(Of ArgumentException)(Function() shown.Width)
                    f.cmdStop.PerformClick()
                    Dim dir = IO.Path.Combine(Application.StartupPath, "Изображения")
                    For Each suffix In {"_right_1.jpg", "_right_2.jpg", "_left_1.jpg", "_left_2.jpg"}
