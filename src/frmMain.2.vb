@@ -310,9 +310,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Function Now_Milliseconds() As Integer
-        ' Counts only within the current hour, from 0 to 3,599,999, and restarts at each full
-        ' hour. At 12:34:56.789 it gives 34*60000 + 56*1000 + 789 = 2,096,789.
-        Return CInt((CDec(Now.Minute) * 60000) + CDec(Now.Second) * 1000 + Now.Millisecond)
+        ' Milliseconds since midnight from one reading of the clock, so a signal that runs over a
+        ' full hour keeps counting up. At 12:34:56.789 it gives 45,296,789.
+        Return CInt(Now.TimeOfDay.TotalMilliseconds)
     End Function
 
     Private Sub tmrColorDuration1_Tick(sender As Object, e As EventArgs) Handles tmrColorDuration1.Tick

@@ -438,22 +438,22 @@ Partial Public Class frmMain
 
                 bResult = sngRnd > f1 And sngRnd <= f2
 
-                Select Case True
-                    Case chkSubReg.Name Like "*00"
-                        picSubReg00.Tag = IIf(bResult, 1, 0)
-                    Case chkSubReg.Name Like "*01"
-                        picSubReg01.Tag = IIf(bResult, 1, 0)
-                    Case chkSubReg.Name Like "*02"
-                        picSubReg02.Tag = IIf(bResult, 1, 0)
-                    Case chkSubReg.Name Like "*10"
-                        picSubReg10.Tag = IIf(bResult, 1, 0)
-                    Case chkSubReg.Name Like "*11"
-                        picSubReg11.Tag = IIf(bResult, 1, 0)
-                    Case chkSubReg.Name Like "*12"
-                        picSubReg12.Tag = IIf(bResult, 1, 0)
-                End Select
-
             End If
+
+            Select Case True
+                Case chkSubReg.Name Like "*00"
+                    picSubReg00.Tag = IIf(bResult, 1, 0)
+                Case chkSubReg.Name Like "*01"
+                    picSubReg01.Tag = IIf(bResult, 1, 0)
+                Case chkSubReg.Name Like "*02"
+                    picSubReg02.Tag = IIf(bResult, 1, 0)
+                Case chkSubReg.Name Like "*10"
+                    picSubReg10.Tag = IIf(bResult, 1, 0)
+                Case chkSubReg.Name Like "*11"
+                    picSubReg11.Tag = IIf(bResult, 1, 0)
+                Case chkSubReg.Name Like "*12"
+                    picSubReg12.Tag = IIf(bResult, 1, 0)
+            End Select
 
         End If
 

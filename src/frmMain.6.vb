@@ -218,6 +218,8 @@ Partial Public Class frmMain
         MaximumCorrection(nudClrDurFrom2) : MaximumCorrection(nudClrDurTo2)
         MaximumCorrection(nudSndDelFrom1) : MaximumCorrection(nudSndDelFrom2)
         MaximumCorrection(nudSndDelTo1) : MaximumCorrection(nudSndDelTo2)
+        MaximumCorrection(nudSndDurFrom1) : MaximumCorrection(nudSndDurTo1)
+        MaximumCorrection(nudSndDurFrom2) : MaximumCorrection(nudSndDurTo2)
     End Sub
 
     ''' <summary>
