@@ -5,13 +5,13 @@ Partial Public Class frmMain
 
     Private Function RemainMinutesText() As String
         Dim s1 As String
-        Dim iSec = miArrIntervals(I_TIME, miNextSignal) * 0.001D
+        Dim iSec = miArrIntervals(I_TIME, miNextSignal) * MSEC_TO_SEC
         ' Convert.ToInt64 rounds to nearest, so the quotient can be one minute too many; the next
         ' line steps it back. Example: 119.7 s rounds to 120, giving 2 min, corrected to 1 min and
         ' 59.7 s.
-        Dim iMin As Integer = Convert.ToInt64(iSec) \ 60
-        If iMin > iSec / 60 Then iMin -= 1
-        Dim dSec As Decimal = iSec - iMin * 60
+        Dim iMin As Integer = Convert.ToInt64(iSec) \ MIN_TO_SEC
+        If iMin > iSec / MIN_TO_SEC Then iMin -= 1
+        Dim dSec As Decimal = iSec - iMin * MIN_TO_SEC
         ' Whole seconds are shown without a decimal when the tenths digit rounds to zero: 12.04
         ' shows as 12, 12.3 stays 12.3.
         If Decimal.Compare(Decimal.Round(dSec, 1, MidpointRounding.ToEven), Decimal.Round(dSec, 0, MidpointRounding.ToEven)) = 0 Then
@@ -27,7 +27,7 @@ Partial Public Class frmMain
             ' column without moving the field; at the upper bound the current column is used.
             Dim miNextSignal As Integer = Me.miNextSignal
             If Me.miNextSignal < miArrIntervals.GetUpperBound(1) Then miNextSignal += 1
-            lblStatus.Text = NEXT_SIGNAL_S1 & (miArrIntervals(I_INTERVAL, miNextSignal) * 0.001D).ToString & S1_SEC
+            lblStatus.Text = NEXT_SIGNAL_S1 & (miArrIntervals(I_INTERVAL, miNextSignal) * MSEC_TO_SEC).ToString & S1_SEC
         End If
         ' The first true case wins: under a minute shows only seconds, an exact minute count shows
         ' only minutes, e.g. 60 s gives "1 мин".
@@ -45,7 +45,7 @@ Partial Public Class frmMain
     Private Function RemainSeriesText() As String
         Dim s1 As String = miRemainSeries.ToString
         Select Case True
-            Case s1 Like "0" : RemainSeriesText = LAST_SERIES
+            Case s1 Like CHR_0 : RemainSeriesText = LAST_SERIES
             Case s1 Like MSK_056789 : RemainSeriesText = s1 & S1_SERIY
             Case s1 Like MSK_1_1234 : RemainSeriesText = s1 & S1_SERIY
             Case s1 Like MSK_1 : RemainSeriesText = s1 & S1_SERIYA
@@ -75,20 +75,20 @@ Partial Public Class frmMain
             .lblColorDuration1.Visible = .chkColor1.Checked
             .lblColorDuration2.Visible = .chkColor2.Checked
 
-            .btnSound1.Enabled = .btnSpk1.ImageKey.Equals("ActSpk")
-            .btnSound2.Enabled = .btnSpk2.ImageKey.Equals("ActSpk")
+            .btnSound1.Enabled = .btnSpk1.ImageKey.Equals(ACT_SPK)
+            .btnSound2.Enabled = .btnSpk2.ImageKey.Equals(ACT_SPK)
             .nudSndDelFrom1.Enabled = .chkSound1.Checked
             .btnSndDelLER1.Enabled = .chkSound1.Checked
             .nudSndDelTo1.Enabled = .chkSound1.Checked
             .nudSndDelFrom2.Enabled = .chkSound2.Checked
             .btnSndDelLER2.Enabled = .chkSound2.Checked
             .nudSndDelTo2.Enabled = .chkSound2.Checked
-            .nudSndDurFrom1.Enabled = .chkSound1.Checked And .btnSpk1.ImageKey.Equals("SysSpk")
-            .btnSndDurLER1.Enabled = .chkSound1.Checked And .btnSpk1.ImageKey.Equals("SysSpk")
-            .nudSndDurTo1.Enabled = .chkSound1.Checked And .btnSpk1.ImageKey.Equals("SysSpk")
-            .nudSndDurFrom2.Enabled = .chkSound2.Checked And .btnSpk2.ImageKey.Equals("SysSpk")
-            .btnSndDurLER2.Enabled = .chkSound2.Checked And .btnSpk2.ImageKey.Equals("SysSpk")
-            .nudSndDurTo2.Enabled = .chkSound2.Checked And .btnSpk2.ImageKey.Equals("SysSpk")
+            .nudSndDurFrom1.Enabled = .chkSound1.Checked And .btnSpk1.ImageKey.Equals(SYS_SPK)
+            .btnSndDurLER1.Enabled = .chkSound1.Checked And .btnSpk1.ImageKey.Equals(SYS_SPK)
+            .nudSndDurTo1.Enabled = .chkSound1.Checked And .btnSpk1.ImageKey.Equals(SYS_SPK)
+            .nudSndDurFrom2.Enabled = .chkSound2.Checked And .btnSpk2.ImageKey.Equals(SYS_SPK)
+            .btnSndDurLER2.Enabled = .chkSound2.Checked And .btnSpk2.ImageKey.Equals(SYS_SPK)
+            .nudSndDurTo2.Enabled = .chkSound2.Checked And .btnSpk2.ImageKey.Equals(SYS_SPK)
 
             .btnSpk1.Enabled = .chkSound1.Checked
             .btnSpk2.Enabled = .chkSound2.Checked
@@ -98,13 +98,13 @@ Partial Public Class frmMain
             .btnSound1.Enabled = .chkSound1.Checked
             .btnSound2.Enabled = .chkSound2.Checked
 
-            .btnSound1.Visible = .btnSpk1.ImageKey.Equals("ActSpk")
-            .btnSound2.Visible = .btnSpk2.ImageKey.Equals("ActSpk")
+            .btnSound1.Visible = .btnSpk1.ImageKey.Equals(ACT_SPK)
+            .btnSound2.Visible = .btnSpk2.ImageKey.Equals(ACT_SPK)
 
             .nudSysSpkTon1.Enabled = .chkSound1.Checked
             .nudSysSpkTon2.Enabled = .chkSound2.Checked
-            .nudSysSpkTon1.Visible = .btnSpk1.ImageKey.Equals("SysSpk")
-            .nudSysSpkTon2.Visible = .btnSpk2.ImageKey.Equals("SysSpk")
+            .nudSysSpkTon1.Visible = .btnSpk1.ImageKey.Equals(SYS_SPK)
+            .nudSysSpkTon2.Visible = .btnSpk2.ImageKey.Equals(SYS_SPK)
             ' The tone label appears while either tone box is both visible and enabled.
             .lblTon.Visible = (.nudSysSpkTon1.Visible And .nudSysSpkTon1.Enabled) Or (.nudSysSpkTon2.Visible And .nudSysSpkTon2.Enabled)
         End With
@@ -125,7 +125,7 @@ Partial Public Class frmMain
                 ' "Л" moves linearly from From towards To as series are used up. Example: 10
                 ' series started, 4 left, gives 0.6; From 2, To 7 gives 5. miStartSeries must not
                 ' be zero here.
-                Case "Л" : dVar = (miStartSeries - miRemainSeries) / miStartSeries
+                Case LINEAR : dVar = (miStartSeries - miRemainSeries) / miStartSeries
                     Select Case True
                         Case nudFrom.Value > nudTo.Value : CountFromTo = nudFrom.Value - (nudFrom.Value - nudTo.Value) * dVar
                         Case nudFrom.Value < nudTo.Value : CountFromTo = nudFrom.Value + (nudTo.Value - nudFrom.Value) * dVar
@@ -133,7 +133,7 @@ Partial Public Class frmMain
                     End Select
                     Exit Function
                 ' "=" always takes the From value and ignores To.
-                Case "=" : CountFromTo = nudFrom.Value
+                Case EQUALS : CountFromTo = nudFrom.Value
                     Exit Function
             End Select
         End If
@@ -145,8 +145,8 @@ Partial Public Class frmMain
     End Function
 
     Private Sub FillingIntervals(Optional ByVal bIntervalChange As Boolean = False)
-        Dim lIntervalPause As Decimal = nudIntervalPause.Value * 1000,
-            lIntervalSignal As Decimal = nudIntervalSignal.Value * 1000, lIntervalMin As Int32
+        Dim lIntervalPause As Decimal = nudIntervalPause.Value * SEC_TO_MSEC,
+            lIntervalSignal As Decimal = nudIntervalSignal.Value * SEC_TO_MSEC, lIntervalMin As Int32
         Dim I As Integer = 0, I_SIGNAL As Integer = 0, I_TIMES As Integer = 0
         Select Case True
             Case rbSignals.Checked
@@ -179,7 +179,7 @@ Partial Public Class frmMain
                         I_TIMES = miArrIntervals(I_TIME, miNextSignal)
                     Else
                         ' Minutes to milliseconds: 5 min gives 300000.
-                        I_TIMES = CountFromTo(nudMinutesFrom, nudMinutesTo, btnMinutesLER) * 60000 'объём
+                        I_TIMES = CountFromTo(nudMinutesFrom, nudMinutesTo, btnMinutesLER) * MIN_TO_MSEC 'объём
                     End If
 
                     ' The pause is the shortest possible gap, so total divided by pause bounds the
@@ -243,8 +243,8 @@ Partial Public Class frmMain
             Case FormWindowState.Maximized : MainWinLocSize = FormWindowState.Maximized.ToString
             Case FormWindowState.Minimized : MainWinLocSize = FormWindowState.Minimized.ToString
             Case Else
-                MainWinLocSize = Me.Left.ToString & "," & Me.Top.ToString & "," &
-                    Me.Width.ToString & "," & Me.Height.ToString
+                MainWinLocSize = Me.Left.ToString & CHR_COMMA & Me.Top.ToString & CHR_COMMA &
+                    Me.Width.ToString & CHR_COMMA & Me.Height.ToString
         End Select
     End Function
 
@@ -257,7 +257,7 @@ Partial Public Class frmMain
         ' No setting is written while IsFormLoad returns True, so filling the form does not save
         ' values back. The key is the control's Tag.
         If IsFormLoad(Me, mbLoad) Then Exit Sub
-        SetINI(oNUD.Tag, oNUD.Value.ToString, "Settings")
+        SetINI(oNUD.Tag, oNUD.Value.ToString, SETTINGS)
     End Sub
 
     Private Sub lblRemainSignals_Click(sender As Object, e As EventArgs) Handles lblRemainSignals.Click

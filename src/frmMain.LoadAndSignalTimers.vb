@@ -8,26 +8,26 @@ Partial Public Class frmMain
 
     Private Sub frmMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Saved on every close, including the one caused by Application.Exit.
-        SetINI("LastVariant", cbVar.Text, "Settings")
+        SetINI(KEY_LAST_VAR, cbVar.Text, SETTINGS)
     End Sub
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         mbLoad = True
         msAppName = Application.ProductName
         msAppPath = Application.StartupPath
-        Dim arrV() As String = Split(Application.ProductVersion, ".")
+        Dim arrV() As String = Split(Application.ProductVersion, CHR_POINT)
         ' Uses the major version plus the minor version padded to two digits, so version 1.5.x.x
         ' shows as "1.05".
-        TI = msAppName & " " & arrV(0) & "." & Format(CInt(arrV(1)), "00")
+        TI = msAppName & S1 & arrV(0) & CHR_POINT & Format(CInt(arrV(1)), "00")
         Me.Text = TI
-        gsImagesPath = System.IO.Path.Combine(msAppPath, "Изображения")
-        gsSoundsPath = System.IO.Path.Combine(msAppPath, "Звуки")
-        gffnINI = msAppPath & "\LanneRa.ini"
+        gsImagesPath = System.IO.Path.Combine(msAppPath, IMAGES)
+        gsSoundsPath = System.IO.Path.Combine(msAppPath, SOUNDS)
+        gffnINI = msAppPath & B_S & LANNERA_INI
         With My.Application.Info
-            lblCopyRight.Text = String.Format("Версия файла {0}", .Version.ToString) & "     " & .Copyright
+            lblCopyRight.Text = String.Format("Версия файла {0}", .Version.ToString) & S5 & .Copyright
         End With
 
-        Dim sWindowLocationAndSize As String = GetINI("WindowLocationAndSize", "0", "Settings")
+        Dim sWindowLocationAndSize As String = GetINI(KEY_WIN_LOC_SIZE, "0", SETTINGS)
         Select Case sWindowLocationAndSize
             Case Windows.Forms.FormWindowState.Minimized.ToString
                 Me.WindowState = FormWindowState.Minimized
@@ -38,7 +38,7 @@ Partial Public Class frmMain
                     ' The setting is stored either as "left,top,width,height" or as a window state
                     ' name. The default "0" has one part and changes nothing. A non-numeric part
                     ' stops the restore at that point and sets the state to Normal.
-                    Dim aPosSize() As String = Split(sWindowLocationAndSize, ",")
+                    Dim aPosSize() As String = Split(sWindowLocationAndSize, CHR_COMMA)
                     If aPosSize.Length = 4 Then
                         Me.Left = CInt(aPosSize(0))
                         Me.Top = CInt(aPosSize(1))
@@ -50,17 +50,17 @@ Partial Public Class frmMain
                 End Try
         End Select
 
-        chkContinueExercises.Checked = GetINI(KEY_CONTINUE_EXERCISES, "0", "Settings").Equals("1")
-        btnVarsLER.Text = GetINI(KEY_VARS_LER, "=", "Settings")
+        chkContinueExercises.Checked = GetINI(KEY_CONTINUE_EXERCISES, "0", SETTINGS).Equals("1")
+        btnVarsLER.Text = GetINI(KEY_VARS_LER, EQUALS, SETTINGS)
         nudVarFrom.Tag = KEY_VAR_FROM
         nudVarTo.Tag = KEY_VAR_TO
         Try
-            nudVarFrom.Value = GetINI(CStr(nudVarFrom.Tag), "1", "Settings")
+            nudVarFrom.Value = GetINI(CStr(nudVarFrom.Tag), STR_1, SETTINGS)
         Catch ex As Exception
             nudVarFrom.Value = 1
         End Try
         Try
-            nudVarTo.Value = GetINI(CStr(nudVarTo.Tag), "1", "Settings")
+            nudVarTo.Value = GetINI(CStr(nudVarTo.Tag), STR_1, SETTINGS)
         Catch ex As Exception
             nudVarTo.Value = 1
         End Try
@@ -69,29 +69,29 @@ Partial Public Class frmMain
                 cbVar.Text = GetINI(KEY_LAST_VAR, nudVarFrom.Value.ToString, SETTINGS)
                 If cbVar.Text.Length = 0 Then cbVar.Text = nudVarFrom.Value.ToString
             Catch ex As Exception
-                cbVar.Text = "1"
+                cbVar.Text = STR_1
             End Try
         End If
         ' When exercises are not continued and btnVarsLER shows "=", the variant range collapses
         ' to the current variant.
         If Not chkContinueExercises.Checked Then
-            If btnVarsLER.Text.Equals("=") Then
+            If btnVarsLER.Text.Equals(EQUALS) Then
                 nudVarFrom.Value = CDec(cbVar.Text)
                 nudVarTo.Value = nudVarFrom.Value
             End If
         End If
 
-        btnClrDelLER1.Text = GetINI(KEY_CLR_DEL_LER_1, "=", "")
-        btnClrDelLER2.Text = GetINI(KEY_CLR_DEL_LER_2, "=", "")
-        btnClrDurLER1.Text = GetINI(KEY_CLR_DUR_LER_1, "=", "")
-        btnClrDurLER2.Text = GetINI(KEY_CLR_DUR_LER_2, "=", "")
-        btnSndDelLER1.Text = GetINI(KEY_SND_DEL_LER_1, "=", "")
-        btnSndDelLER2.Text = GetINI(KEY_SND_DEL_LER_2, "=", "")
-        btnSndDurLER1.Text = GetINI(KEY_SND_DUR_LER_1, "=", "")
-        btnSndDurLER2.Text = GetINI(KEY_SND_DUR_LER_2, "=", "")
-        btnSignalsLER.Text = GetINI(KEY_SIGNALS_LER, "=", "")
-        btnMinutesLER.Text = GetINI(KEY_MINUTES_LER, "=", "")
-        btnSeriesLER.Text = GetINI(KEY_SERIES_LER, "=", "")
+        btnClrDelLER1.Text = GetINI(KEY_CLR_DEL_LER_1, EQUALS, "")
+        btnClrDelLER2.Text = GetINI(KEY_CLR_DEL_LER_2, EQUALS, "")
+        btnClrDurLER1.Text = GetINI(KEY_CLR_DUR_LER_1, EQUALS, "")
+        btnClrDurLER2.Text = GetINI(KEY_CLR_DUR_LER_2, EQUALS, "")
+        btnSndDelLER1.Text = GetINI(KEY_SND_DEL_LER_1, EQUALS, "")
+        btnSndDelLER2.Text = GetINI(KEY_SND_DEL_LER_2, EQUALS, "")
+        btnSndDurLER1.Text = GetINI(KEY_SND_DUR_LER_1, EQUALS, "")
+        btnSndDurLER2.Text = GetINI(KEY_SND_DUR_LER_2, EQUALS, "")
+        btnSignalsLER.Text = GetINI(KEY_SIGNALS_LER, EQUALS, "")
+        btnMinutesLER.Text = GetINI(KEY_MINUTES_LER, EQUALS, "")
+        btnSeriesLER.Text = GetINI(KEY_SERIES_LER, EQUALS, "")
 
         Randomize()
 
@@ -107,12 +107,12 @@ Partial Public Class frmMain
         chkImage.Checked = GetINI(KEY_SIGNAL_IMAGE, "1", "").Equals("1")
 
         Try
-            nudSizeFrom.Value = GetINI(KEY_SIZE_FROM, "70", "")
+            nudSizeFrom.Value = GetINI(KEY_SIZE_FROM, STR_70, "")
         Catch ex As Exception
             nudSizeFrom.Value = 70
         End Try
         Try
-            nudSizeTo.Value = GetINI(KEY_SIZE_TO, "90", "")
+            nudSizeTo.Value = GetINI(KEY_SIZE_TO, STR_90, "")
         Catch ex As Exception
             nudSizeTo.Value = 90
         End Try
@@ -141,22 +141,22 @@ Partial Public Class frmMain
             btnWindowColor.BackColor = Color.FromName(COLOR_WINDOW_DEF)
         End Try
         SubRegsSignal(btnWindowColor)
-        btnSpk1.ImageKey = GetINI("Speaker1", "SysSpk", "")
-        btnSpk2.ImageKey = GetINI("Speaker2", "SysSpk", "")
-        NudGetINI(nudSysSpkTon1, "SystemSpeakerTon1", "440")
-        NudGetINI(nudSysSpkTon2, "SystemSpeakerTon2", "440")
+        btnSpk1.ImageKey = GetINI(KEY_SPK_1, SYS_SPK, "")
+        btnSpk2.ImageKey = GetINI(KEY_SPK_2, SYS_SPK, "")
+        NudGetINI(nudSysSpkTon1, KEY_SYS_SPK_TON_1, STR_440)
+        NudGetINI(nudSysSpkTon2, KEY_SYS_SPK_TON_2, STR_440)
 
-        btnSound1.Tag = GetINI("Sound1FileName", "Connect", "Settings")
-        btnSound2.Tag = GetINI("Sound2FileName", "AuthDeny", "Settings")
+        btnSound1.Tag = GetINI(KEY_SOUND_1_FILE_NAME, SOUND_1_DEF, SETTINGS)
+        btnSound2.Tag = GetINI(KEY_SOUND_2_FILE_NAME, SOUND_2_DEF, SETTINGS)
         PanelSubRegsImages()
 
         Try
-            nudIntervalPause.Value = GetINI(KEY_INTERVAL_SILIENCE, "1", "")
+            nudIntervalPause.Value = GetINI(KEY_INTERVAL_SILIENCE, KEY_INTERVAL_SILIENCE_DEF, "")
         Catch ex As Exception
             nudIntervalPause.Value = 1
         End Try
         Try
-            nudIntervalSignal.Value = GetINI(KEY_INTERVAL_SIGNAL, "1", "")
+            nudIntervalSignal.Value = GetINI(KEY_INTERVAL_SIGNAL, KEY_INTERVAL_SIGNAL_DEF, "")
         Catch ex As Exception
             nudIntervalSignal.Value = 1
         End Try
@@ -165,22 +165,22 @@ Partial Public Class frmMain
         MaximumsCorrection()
 
         NudGetINI(nudClrDelFrom1, KEY_CLR_DEL_FROM_1, "0")
-        NudGetINI(nudClrDelTo1, KEY_CLR_DEL_TO_1, "0,5")
+        NudGetINI(nudClrDelTo1, KEY_CLR_DEL_TO_1, STR_05)
         NudGetINI(nudClrDelFrom2, KEY_CLR_DEL_FROM_2, "0")
-        NudGetINI(nudClrDelTo2, KEY_CLR_DEL_TO_2, "0,5")
-        NudGetINI(nudClrDurFrom1, KEY_CLR_DUR_FROM_1, "0,4")
-        NudGetINI(nudClrDurTo1, KEY_CLR_DUR_TO_1, "0,4")
-        NudGetINI(nudClrDurFrom2, KEY_CLR_DUR_FROM_2, "0,4")
-        NudGetINI(nudClrDurTo2, KEY_CLR_DUR_TO_2, "0,4")
+        NudGetINI(nudClrDelTo2, KEY_CLR_DEL_TO_2, STR_05)
+        NudGetINI(nudClrDurFrom1, KEY_CLR_DUR_FROM_1, STR_04)
+        NudGetINI(nudClrDurTo1, KEY_CLR_DUR_TO_1, STR_04)
+        NudGetINI(nudClrDurFrom2, KEY_CLR_DUR_FROM_2, STR_04)
+        NudGetINI(nudClrDurTo2, KEY_CLR_DUR_TO_2, STR_04)
 
-        NudGetINI(nudSndDelFrom1, KEY_SND_DEL_FROM_1, "0,3")
-        NudGetINI(nudSndDelTo1, KEY_SND_DEL_TO_1, "0,3")
-        NudGetINI(nudSndDelFrom2, KEY_SND_DEL_FROM_2, "0,3")
-        NudGetINI(nudSndDelTo2, KEY_SND_DEL_TO_2, "0,3")
-        NudGetINI(nudSndDurFrom1, KEY_SND_DUR_FROM_1, "0,1")
-        NudGetINI(nudSndDurTo1, KEY_SND_DUR_TO_1, "0,1")
-        NudGetINI(nudSndDurFrom2, KEY_SND_DUR_FROM_2, "0,1")
-        NudGetINI(nudSndDurTo2, KEY_SND_DUR_TO_2, "0,1")
+        NudGetINI(nudSndDelFrom1, KEY_SND_DEL_FROM_1, STR_03)
+        NudGetINI(nudSndDelTo1, KEY_SND_DEL_TO_1, STR_03)
+        NudGetINI(nudSndDelFrom2, KEY_SND_DEL_FROM_2, STR_03)
+        NudGetINI(nudSndDelTo2, KEY_SND_DEL_TO_2, STR_03)
+        NudGetINI(nudSndDurFrom1, KEY_SND_DUR_FROM_1, STR_01)
+        NudGetINI(nudSndDurTo1, KEY_SND_DUR_TO_1, STR_01)
+        NudGetINI(nudSndDurFrom2, KEY_SND_DUR_FROM_2, STR_01)
+        NudGetINI(nudSndDurTo2, KEY_SND_DUR_TO_2, STR_01)
         SignalEnabled()
         Select Case GetINI(KEY_WINDOW_REGION, "2", "")
             Case "1" : rbReg1.Checked = True
@@ -202,10 +202,10 @@ Partial Public Class frmMain
         ' at that value.
         miRemainSeries = CountFromTo(nudSeriesFrom, nudSeriesTo, Nothing)
         miStartSeries = miRemainSeries
-        NudGetINI(nudSignalsFrom, KEY_SIGNALS_FROM, "10")
-        NudGetINI(nudSignalsTo, KEY_SIGNALS_TO, "10")
-        NudGetINI(nudMinutesFrom, KEY_MINUTES_FROM, "1")
-        NudGetINI(nudMinutesTo, KEY_MINUTES_TO, "1")
+        NudGetINI(nudSignalsFrom, KEY_SIGNALS_FROM, STR_10)
+        NudGetINI(nudSignalsTo, KEY_SIGNALS_TO, STR_10)
+        NudGetINI(nudMinutesFrom, KEY_MINUTES_FROM, STR_1)
+        NudGetINI(nudMinutesTo, KEY_MINUTES_TO, STR_1)
 
         FillingIntervals(False)
         lblStatus.Text = ""
@@ -228,7 +228,7 @@ Partial Public Class frmMain
         ' Events raised while the window is hidden are ignored as well.
         If mbLoad Or Not Me.Visible Then Exit Sub
         WindowSubRegsSignals()
-        SetINI("WindowLocationAndSize", MainWinLocSize, "Settings")
+        SetINI(KEY_WIN_LOC_SIZE, MainWinLocSize, SETTINGS)
     End Sub
 
     ''' <summary>
@@ -283,11 +283,11 @@ Partial Public Class frmMain
         ' counter reaches 0 below.
         tmrSignal.Interval = miArrIntervals(I_INTERVAL, miNextSignal)
         ' Converts the interval from milliseconds to seconds for display.
-        frmSignal.lblSignal.Text = (tmrSignal.Interval * CDec(10 ^ -3)).ToString
+        frmSignal.lblSignal.Text = (tmrSignal.Interval * MSEC_TO_SEC).ToString
 
         ' Milliseconds per pixel of the timeline. With a 1 s pause, a 1 s signal and lblSignalVar
         ' 400 px wide, one pixel is 2000 / 400 = 5 ms.
-        gdSignalUnit_ms = (nudIntervalPause.Value + nudIntervalSignal.Value) * 1000 / frmSignal.lblSignalVar.Width
+        gdSignalUnit_ms = (nudIntervalPause.Value + nudIntervalSignal.Value) * SEC_TO_MSEC / frmSignal.lblSignalVar.Width
         giSignalStart_ms = Now_Milliseconds()
         ' Passing now minus the interval makes lblSignal span exactly that interval. For example,
         ' 1500 ms at 5 ms per pixel gives 300 px and the text "1.50".
@@ -357,18 +357,18 @@ Partial Public Class frmMain
 
     Private Sub tmrSoundDelay1_Tick(sender As Object, e As EventArgs) Handles tmrSoundDelay1.Tick
         miSound1Start_ms = SignalLabelStart(frmSignal.lblSndDel1, frmSignal.lblSndDur1, Nothing)
-        SoundStart(btnSpk1, nudSysSpkTon1, nudSndDurFrom1, nudSndDurTo1, btnSndDurLER1, btnSound1.Tag + ".wav", "Connect.wav")
+        SoundStart(btnSpk1, nudSysSpkTon1, nudSndDurFrom1, nudSndDurTo1, btnSndDurLER1, btnSound1.Tag + EXT_WAV, SOUND_1_DEF & EXT_WAV)
         tmrSoundDelay1.Enabled = False
         ' For the system speaker the duration bar is closed as soon as SoundStart returns; other
         ' sounds leave it open here.
-        If btnSpk1.ImageKey.Equals("SysSpk") Then SignalLabelEnd(frmSignal.lblSndDur1, miSound1Start_ms, frmSignal.lblBetweenSnd, Nothing)
+        If btnSpk1.ImageKey.Equals(SYS_SPK) Then SignalLabelEnd(frmSignal.lblSndDur1, miSound1Start_ms, frmSignal.lblBetweenSnd, Nothing)
     End Sub
 
     Private Sub tmrSoundDelay2_Tick(sender As Object, e As EventArgs) Handles tmrSoundDelay2.Tick
         miSound2Start_ms = SignalLabelStart(frmSignal.lblSndDel2, frmSignal.lblSndDur2, frmSignal.lblBetweenSnd)
-        SoundStart(btnSpk2, nudSysSpkTon2, nudSndDurFrom2, nudSndDurTo2, btnSndDurLER2, btnSound2.Tag + ".wav", "AuthDeny.wav")
+        SoundStart(btnSpk2, nudSysSpkTon2, nudSndDurFrom2, nudSndDurTo2, btnSndDurLER2, btnSound2.Tag + EXT_WAV, SOUND_2_DEF & EXT_WAV)
         tmrSoundDelay2.Enabled = False
-        If btnSpk2.ImageKey.Equals("SysSpk") Then SignalLabelEnd(frmSignal.lblSndDur2, miSound2Start_ms, Nothing, Nothing)
+        If btnSpk2.ImageKey.Equals(SYS_SPK) Then SignalLabelEnd(frmSignal.lblSndDur2, miSound2Start_ms, Nothing, Nothing)
     End Sub
 
     Private Function SignalLabelStart(lblDelay As Label, lblDuration As Label, Optional lblBetween As Label = Nothing) As Integer
@@ -378,7 +378,7 @@ Partial Public Class frmMain
             ' Elapsed milliseconds divided by milliseconds per pixel, so 600 ms at 5 ms per pixel
             ' gives 120 px and the text "0.60".
             .Width = CInt((iNow_ms - giSignalStart_ms) / gdSignalUnit_ms)
-            .Text = Format((iNow_ms - giSignalStart_ms) * CDec(10 ^ -3), "0.00")
+            .Text = Format((iNow_ms - giSignalStart_ms) * MSEC_TO_SEC, "0.00")
             .Refresh()
         End With
         With lblDuration
@@ -397,7 +397,7 @@ Partial Public Class frmMain
             With lblBetween
                 If iLabelStart_ms >= giSignalStart_ms Then
                     .Width = CInt((iNow_ms - iLabelStart_ms) / gdSignalUnit_ms)
-                    .Text = Format((iNow_ms - iLabelStart_ms) * CDec(10 ^ -3), "0.00")
+                    .Text = Format((iNow_ms - iLabelStart_ms) * MSEC_TO_SEC, "0.00")
                 Else
                     .Width = 1
                     .Text = ""
@@ -412,7 +412,7 @@ Partial Public Class frmMain
         Dim iNow_ms As Integer = Now_Milliseconds()
         With lblDuration
             .Width = CInt((iNow_ms - iStart_ms) / gdSignalUnit_ms)
-            .Text = Format((iNow_ms - iStart_ms) * CDec(10 ^ -3), "0.00")
+            .Text = Format((iNow_ms - iStart_ms) * MSEC_TO_SEC, "0.00")
             .Refresh()
         End With
         If Not lblBetween Is Nothing Then

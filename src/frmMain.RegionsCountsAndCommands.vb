@@ -38,13 +38,13 @@ Partial Public Class frmMain
         If sender.Checked Then
             ' Falls back to the default when the stored text isn't numeric or lies outside the
             ' scrollbar's Minimum..Maximum, where setting Value throws.
-            Try : vsbMiddleSubRegSize.Value = CInt(GetINI(KEY_MIDDLE_SUBREG_SIZE + sender.Tag, "33", ""))
+            Try : vsbMiddleSubRegSize.Value = CInt(GetINI(KEY_MIDDLE_SUBREG_SIZE + sender.Tag, STR_33, ""))
             Catch ex As Exception : vsbMiddleSubRegSize.Value = 33 : End Try
             ' Setting Value in code doesn't raise Scroll, so the handler is called directly to
             ' apply the layout. The Nothing argument marks it as not a user scroll.
             vsbMiddleSubRegSize_Scroll(vsbMiddleSubRegSize, Nothing)
 
-            Try : hsbCenterSubRegSize.Value = CInt(GetINI(KEY_CENTER_SUBREG_SIZE + sender.Tag, "50", ""))
+            Try : hsbCenterSubRegSize.Value = CInt(GetINI(KEY_CENTER_SUBREG_SIZE + sender.Tag, STR_50, ""))
             Catch ex As Exception : hsbCenterSubRegSize.Value = 50 : End Try
             hsbCenterSubRegSize_Scroll(hsbCenterSubRegSize, Nothing)
         End If
@@ -75,7 +75,7 @@ Partial Public Class frmMain
         tlpRegions.RowStyles(2).Height = (100 - iMiddle) / 2
 
         ToolTip1.SetToolTip(vsbMiddleSubRegSize, "Высота средней области окна — " _
-            & iMiddle.ToString & " %")
+            & iMiddle.ToString & S1_PROC)
 
         ' Checked exactly when the middle row is one third, i.e. scrollbar value 67.
         chkMiddleSubReg.Checked = iMiddle = 33
@@ -127,7 +127,7 @@ Partial Public Class frmMain
         tlpRegions.ColumnStyles(1).Width = 100 - iCenter
 
         ToolTip1.SetToolTip(hsbCenterSubRegSize, "Смещение середины окна — " _
-            & iCenter.ToString & " %")
+            & iCenter.ToString & S1_PROC)
 
         ' Checked exactly when the split is centered at 50.
         chkCenterSubReg.Checked = iCenter = 50
@@ -182,7 +182,7 @@ Partial Public Class frmMain
         End Select
         ' Saved as "1"/"0"; the reader treats only "1" as on.
         SetINI(KEY_WINDOW_SUBREG & sReg & ToolTip1.GetToolTip(chkSubReg), _
-            CStr(IIf(chkSubReg.Checked, "1"c, "0"c)), "")
+            IIf(chkSubReg.Checked, CHR_1, CHR_0), "")
     End Sub
 
     Private Sub PanelSubRegsColors()
@@ -298,7 +298,7 @@ Partial Public Class frmMain
         ' In "=" mode the paired control mirrors this one. That control's ValueChanged mirrors
         ' back the same value, and NumericUpDown raises no event for an unchanged value, so the
         ' ping-pong stops after one round.
-        If btnLER.Text.Equals("=") Then nudOther.Value = nud.Value
+        If btnLER.Text.Equals(EQUALS) Then nudOther.Value = nud.Value
         If sKey.Length > 0 Then SetINI(sKey, nud.Value.ToString, sSect)
     End Sub
 
@@ -337,8 +337,8 @@ Partial Public Class frmMain
         FillingIntervals(False)
 
         ' Stored as "1" or an empty string, not "0".
-        SetINI(KEY_SIGNALS, IIf(rbSignals.Checked, "1"c, ""), "")
-        SetINI(KEY_MINUTES, IIf(rbMinutes.Checked, "1"c, ""), "")
+        SetINI(KEY_SIGNALS, IIf(rbSignals.Checked, CHR_1, ""), "")
+        SetINI(KEY_MINUTES, IIf(rbMinutes.Checked, CHR_1, ""), "")
     End Sub
 
     Private Sub chkContinueExercises_CheckedChanged(ByVal _
@@ -351,7 +351,7 @@ Partial Public Class frmMain
         If IsFormLoad(Me, mbLoad) Then Exit Sub
 
         ' This key lives in the "Settings" section, unlike most keys here.
-        SetINI(KEY_CONTINUE_EXERCISES, IIf(chkContinueExercises.Checked, "1"c, ""), "Settings")
+        SetINI(KEY_CONTINUE_EXERCISES, IIf(chkContinueExercises.Checked, CHR_1, ""), SETTINGS)
     End Sub
 
     Private Sub nudSeriesCount_ValueChanged(ByVal sender As _
@@ -406,9 +406,9 @@ Partial Public Class frmMain
         ' form load therefore never advances the mode.
         If Not mbButtonLERTextChanged Then
             Select Case btnLER.Text
-                Case "=" : btnLER.Text = "Л"
-                Case "Л" : btnLER.Text = "С"
-                Case "С" : btnLER.Text = "="
+                Case EQUALS : btnLER.Text = LINEAR
+                Case LINEAR : btnLER.Text = RANDOM
+                Case RANDOM : btnLER.Text = EQUALS
             End Select
         End If
 
@@ -433,7 +433,7 @@ Partial Public Class frmMain
 
             Case btnLER Is btnSeriesLER : SetINI(KEY_SERIES_LER, btnLER.Text, "")
 
-            Case btnLER Is btnVarsLER : SetINI(KEY_VARS_LER, btnLER.Text, "Settings")
+            Case btnLER Is btnVarsLER : SetINI(KEY_VARS_LER, btnLER.Text, SETTINGS)
         End Select
 
     End Sub
@@ -447,7 +447,7 @@ Partial Public Class frmMain
 
         ' Only the "=" mode pins the range. Leaving the button copies From into To, so switching
         ' to "=" immediately collapses the range to a single value.
-        If Not btn.Text.Equals("=") Then Exit Sub
+        If Not btn.Text.Equals(EQUALS) Then Exit Sub
 
         Select Case True
 
@@ -505,7 +505,7 @@ Partial Public Class frmMain
         ' Seconds to milliseconds, e.g. 2.5 → 2500. Zero is skipped because Timer.Interval rejects
         ' values below 1; the previous interval is kept instead.
         If nudIntervalSignal.Value > 0 Then _
-            tmrSignal.Interval = CInt(nudIntervalSignal.Value * 1000)
+            tmrSignal.Interval = CInt(nudIntervalSignal.Value * SEC_TO_MSEC)
 
         lblStatus.Text = ""
 
@@ -546,8 +546,8 @@ Partial Public Class frmMain
             End If
             ' Stored intervals are in milliseconds, e.g. 1500 → "1.5". miNextSignal must be a
             ' valid column of miArrIntervals.
-            lblStatus.Text = NEXT_SIGNAL_S1 & (miArrIntervals(I_INTERVAL, miNextSignal) * 0.001D).ToString & S1_SEC
-            EndMessage("*")
+            lblStatus.Text = NEXT_SIGNAL_S1 & (miArrIntervals(I_INTERVAL, miNextSignal) * MSEC_TO_SEC).ToString & S1_SEC
+            EndMessage(VIEWPOINT)
         End If
 
         ' The text is read again after the block above, so a first start goes straight to the
@@ -569,7 +569,7 @@ Partial Public Class frmMain
 
                 chkContinueExercises.Enabled = False
 
-                EndMessage("*")
+                EndMessage(VIEWPOINT)
 
             Case CMD_PAUSE
                 cmdStart.Text = CMD_CONTINUE

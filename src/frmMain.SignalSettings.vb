@@ -9,21 +9,21 @@ Partial Public Class frmMain
         Dim SoundDuration As Decimal
         ' An ImageKey other than "SysSpk" or "ActSpk" plays nothing.
         Select Case btnSpk.ImageKey
-            Case "SysSpk"
+            Case SYS_SPK
                 SoundDuration = CountFromTo(nudSndDurFrom, nudSndDurTo, btnLER)
                 If SoundDuration > 0 Then
                     ' SoundDuration is scaled by 1000, so a duration of 0.25 is passed as 250. A
                     ' duration of 0 or less plays nothing.
-                    SystemConsoleBeep(nudSysSpkTon.Value, SoundDuration * 1000)
+                    SystemConsoleBeep(nudSysSpkTon.Value, SoundDuration * SEC_TO_MSEC)
                 End If
-            Case "ActSpk"
+            Case ACT_SPK
                 ' Background play returns at once. If a step throws, the next is tried: the
                 ' default file, then the system Beep sound, then Console.Beep.
                 Try
-                    My.Computer.Audio.Play(gsSoundsPath & "\" & fnPlay, AudioPlayMode.Background)
+                    My.Computer.Audio.Play(gsSoundsPath & B_S & fnPlay, AudioPlayMode.Background)
                 Catch exp1 As Exception
                     Try
-                        My.Computer.Audio.Play(gsSoundsPath & "\" & fnPlayDef, AudioPlayMode.Background)
+                        My.Computer.Audio.Play(gsSoundsPath & B_S & fnPlayDef, AudioPlayMode.Background)
                     Catch exp2 As Exception
                         Try
                             System.Media.SystemSounds.Beep.Play()
@@ -36,21 +36,21 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnSound1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSound1.Click
-        Dim sFilePath As String = GetFileName("Звуковые файлы (*.wav) | *.wav", btnSound1.Tag, gsSoundsPath)
+        Dim sFilePath As String = GetFileName(FILTER_WAV, btnSound1.Tag, gsSoundsPath)
         If sFilePath.Length = 0 Then Exit Sub
         ' The Tag keeps the name without ".wav", and the same value is saved under Sound1FileName
         ' in the Settings section.
         btnSound1.Tag = System.IO.Path.GetFileNameWithoutExtension(sFilePath)
-        SetINI("Sound1FileName", btnSound1.Tag, "Settings")
+        SetINI(KEY_SOUND_1_FILE_NAME, btnSound1.Tag, SETTINGS)
     End Sub
 
     Private Sub btnSound2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSound2.Click
-        Dim sFilePath As String = GetFileName("Звуковые файлы (*.wav) | *.wav", btnSound2.Tag, gsSoundsPath)
+        Dim sFilePath As String = GetFileName(FILTER_WAV, btnSound2.Tag, gsSoundsPath)
         If sFilePath.Length = 0 Then Exit Sub
         ' The Tag keeps the name without ".wav", and the same value is saved under Sound2FileName
         ' in the Settings section.
         btnSound2.Tag = System.IO.Path.GetFileNameWithoutExtension(sFilePath)
-        SetINI("Sound2FileName", btnSound2.Tag, "Settings")
+        SetINI(KEY_SOUND_2_FILE_NAME, btnSound2.Tag, SETTINGS)
     End Sub
 
     ''' <summary>
@@ -80,14 +80,14 @@ Partial Public Class frmMain
             frmSignal.FormSignalInitialise()
             EndMessage(END_OF_EXERCISE)
             Select Case btnSpk1.ImageKey
-                Case "SysSpk"
+                Case SYS_SPK
                     SystemSpeakerStopPlay()
-                Case "ActSpk"
+                Case ACT_SPK
                     Try
                         ' WaitToComplete blocks the UI thread until the file ends. The
                         ' end-of-exercise message stays on screen for the whole sound, and the
                         ' variant switch below happens only afterwards.
-                        My.Computer.Audio.Play(gsSoundsPath & "\" & GetINI(KEY_SOUND_END_FILE_NAME, SOUND_END_DEF, SETTINGS) & EXT_WAV, AudioPlayMode.WaitToComplete)
+                        My.Computer.Audio.Play(gsSoundsPath & B_S & GetINI(KEY_SOUND_END_FILE_NAME, SOUND_END_DEF, SETTINGS) & EXT_WAV, AudioPlayMode.WaitToComplete)
                     Catch exp1 As Exception
                         SystemSpeakerStopPlay()
                     End Try
@@ -113,17 +113,17 @@ Partial Public Class frmMain
         Else
             EndMessage(END_OF_SERIES)
             Select Case btnSpk1.ImageKey
-                Case "SysSpk"
+                Case SYS_SPK
                     SystemSpeakerSeriesPlay()
-                Case "ActSpk"
+                Case ACT_SPK
                     Try
-                        My.Computer.Audio.Play(gsSoundsPath & "\" & GetINI(KEY_SOUND_SER_FILE_NAME, SOUND_SER_DEF, SETTINGS) & EXT_WAV, AudioPlayMode.WaitToComplete)
+                        My.Computer.Audio.Play(gsSoundsPath & B_S & GetINI(KEY_SOUND_SER_FILE_NAME, SOUND_SER_DEF, SETTINGS) & EXT_WAV, AudioPlayMode.WaitToComplete)
                     Catch exp1 As Exception
                         SystemSpeakerSeriesPlay()
                     End Try
             End Select
             ' A green "*" stays in the label after the end-of-series sound.
-            EndMessage("*")
+            EndMessage(VIEWPOINT)
         End If
         ' Each tick handles one end of series or exercise, and the timer is switched off before
         ' cmdStop_Click runs.
@@ -140,7 +140,7 @@ Partial Public Class frmMain
             lblRemainSeries.Text = ZERO_SERIES
             lblRemainSeries.Refresh()
         Else
-            lblEnd.ForeColor = Drawing.Color.FromName(CStr("Green"))
+            lblEnd.ForeColor = Drawing.Color.FromName("Green")
         End If
         ' Refresh paints at once. Callers follow this with a blocking sound, and a plain
         ' invalidate would not be painted during it.
@@ -208,12 +208,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImage.Click
-        Dim sFilePath As String = GetFileName("Файлы изображений (*.jpg) | *.jpg", chkImage.Tag, gsImagesPath)
+        Dim sFilePath As String = GetFileName(FILTER_JPG, chkImage.Tag, gsImagesPath)
         If sFilePath.Length = 0 Then Exit Sub
         ' Only the part before the first underscore is kept, so "cat_2.jpg" stores "cat".
         ' "cat.jpg" stores "cat", and "_cat.jpg", with its underscore at position 0, stores
         ' "_cat".
-        Dim iPos As Integer = sFilePath.IndexOf("_"c)
+        Dim iPos As Integer = sFilePath.IndexOf(U_LINE)
         If iPos < 1 Then
             chkImage.Tag = System.IO.Path.GetFileNameWithoutExtension(sFilePath)
         Else
@@ -270,12 +270,12 @@ Partial Public Class frmMain
     Private Sub NudLostFocus(ByVal nudFrom As System.Windows.Forms.NumericUpDown, _
 ByVal nudTo As System.Windows.Forms.NumericUpDown, _
 ByVal btnLER As System.Windows.Forms.Button)
-        If btnLER.Text.Equals("=") Then
+        If btnLER.Text.Equals(EQUALS) Then
             ' от = до
             nudTo.Value = nudFrom.Value
         ElseIf nudFrom.Value = nudTo.Value Then
             ' не изменилось
-            btnLER.Text = "="
+            btnLER.Text = EQUALS
         End If
     End Sub
 
@@ -389,13 +389,13 @@ Handles nudClrDelFrom1.ValueChanged, nudClrDelFrom2.ValueChanged, _
         Dim btnCur As System.Windows.Forms.Button = CType(sender, System.Windows.Forms.Button)
         ' Any other key is left unchanged but is still saved below.
         Select Case btnCur.ImageKey
-            Case "SysSpk" : btnCur.ImageKey = "ActSpk"
-            Case "ActSpk" : btnCur.ImageKey = "SysSpk"
+            Case SYS_SPK : btnCur.ImageKey = ACT_SPK
+            Case ACT_SPK : btnCur.ImageKey = SYS_SPK
         End Select
         SignalEnabled()
         Select Case True
-            Case btnCur Is btnSpk1 : SetINI("Speaker1", btnSpk1.ImageKey, "")
-            Case btnCur Is btnSpk2 : SetINI("Speaker2", btnSpk2.ImageKey, "")
+            Case btnCur Is btnSpk1 : SetINI(KEY_SPK_1, btnSpk1.ImageKey, "")
+            Case btnCur Is btnSpk2 : SetINI(KEY_SPK_2, btnSpk2.ImageKey, "")
         End Select
     End Sub
 

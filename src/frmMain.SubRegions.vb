@@ -23,12 +23,12 @@ Partial Public Class frmMain
 
             ' Only cells with Tag above zero take part: picked cells (1) and cells squared without
             ' a new picture (2). Cells with Tag 0 are left as they are.
-            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, "_right_1.jpg", "_left_1.jpg")
-            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, "_right_1.jpg", "_left_1.jpg")
-            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, "_right_1.jpg", "_left_1.jpg")
-            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, "_right_1.jpg", "_left_1.jpg")
-            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, "_right_1.jpg", "_left_1.jpg")
-            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, "_right_1.jpg", "_left_1.jpg")
+            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
+            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
+            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
+            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
+            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
+            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
 
             tmrFromTo.Enabled = False
             tmrFromTo.Interval = 1
@@ -53,12 +53,12 @@ Partial Public Class frmMain
             ' From 0.66 up to 1 the cells hold the end size with the second pictures.
             Dim sngSize As Single = nudSizeTo.Value / 100
 
-            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, "_right_2.jpg", "_left_2.jpg")
-            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, "_right_2.jpg", "_left_2.jpg")
-            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, "_right_2.jpg", "_left_2.jpg")
-            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, "_right_2.jpg", "_left_2.jpg")
-            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, "_right_2.jpg", "_left_2.jpg")
-            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, "_right_2.jpg", "_left_2.jpg")
+            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
+            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
+            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
+            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
+            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
+            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
 
             lblColorDuration1.Text = diff_ms.ToString
 
@@ -87,7 +87,7 @@ Partial Public Class frmMain
                                 Optional ByVal nudEndValue As NumericUpDown = Nothing,
                                 Optional ByVal btnLER As Button = Nothing) As Integer
 
-        Dim iInterval As Integer = nudValue.Value * 1000
+        Dim iInterval As Integer = nudValue.Value * SEC_TO_MSEC
 
         If chkSignal.Checked = True And nudValue.Value > 0 Then
 
@@ -99,14 +99,14 @@ Partial Public Class frmMain
 
                 Select Case btnLER.Text
 
-                    Case "="
+                    Case EQUALS
 
-                    Case "Л"
+                    Case LINEAR
                         ' Линейная функция от количества серий, пока линейно - остаток серий(2) делим на количество серий в начале сеанса(1).
                         decRnd = (miStartSeries - miRemainSeries) / miStartSeries
-                        iInterval = iInterval + (nudEndValue.Value - nudValue.Value) * decRnd * 1000
+                        iInterval = iInterval + (nudEndValue.Value - nudValue.Value) * decRnd * SEC_TO_MSEC
 
-                    Case "С"
+                    Case RANDOM
                         ' Случайный интервал
                         Dim iSing As Boolean = True
                         Select Case iSing
@@ -114,9 +114,9 @@ Partial Public Class frmMain
                                 ' The draw lies between the smaller and the larger bound,
                                 ' whichever field holds which. Equal bounds match neither case and
                                 ' keep the start interval.
-                                iInterval = (nudEndValue.Value + (nudValue.Value - nudEndValue.Value) * Rnd()) * 1000
+                                iInterval = (nudEndValue.Value + (nudValue.Value - nudEndValue.Value) * Rnd()) * SEC_TO_MSEC
                             Case nudValue.Value < nudEndValue.Value
-                                iInterval = (nudValue.Value + (nudEndValue.Value - nudValue.Value) * Rnd()) * 1000
+                                iInterval = (nudValue.Value + (nudEndValue.Value - nudValue.Value) * Rnd()) * SEC_TO_MSEC
                         End Select
 
                 End Select
@@ -239,7 +239,7 @@ Partial Public Class frmMain
                     picSubReg.BackColor = btnColor.BackColor
                     ' In flash mode pictures show only for the lit colour btnColor1.
                     If chkImage.Checked And btnColor Is btnColor1 Then
-                        SubRegSize(picSubReg, sngSize, "_right_2.jpg", "_left_2.jpg", btnColor)
+                        SubRegSize(picSubReg, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ, btnColor)
                     Else
                         SubRegSize(picSubReg, sngSize)
                         picSubReg.Image = Nothing
@@ -252,7 +252,7 @@ Partial Public Class frmMain
                     If btnColor Is btnWindowColor Then
                         ' Фон окна
                         picSubReg.BackColor = btnColor1.BackColor
-                        SubRegSize(picSubReg, nudSizeFrom.Value / 100, "_right_1.jpg", "_left_1.jpg", btnColor1)
+                        SubRegSize(picSubReg, nudSizeFrom.Value / 100, RIGHT_1_IPJ, LEFT_1_IPJ, btnColor1)
                     Else
                         ' Радно-кнопочная подсветка
                         picSubReg.BackColor = btnColor.BackColor
@@ -287,14 +287,14 @@ Partial Public Class frmMain
         Dim sngScale As Single
         With tlpRegsSignal
             sngScale = .Height / 100
-            If sSubRegName Like "*0" Then
+            If sSubRegName Like MASK_ROW_0 Then
                 ' Row heights are read as percentages of the panel height; e.g. a 300 px panel, a
                 ' 40 % row and size 0.5 give 40 × 3 × 0.5 = 60 px. The last digit of the name
                 ' selects the row, and any other ending returns 0.
                 Return .RowStyles(0).Height * sngScale * sngSize
-            ElseIf sSubRegName Like MSK_1 Then
+            ElseIf sSubRegName Like MASK_ROW_1 Then
                 Return .RowStyles(1).Height * sngScale * sngSize
-            ElseIf sSubRegName Like "*2" Then
+            ElseIf sSubRegName Like MASK_ROW_2 Then
                 Return .RowStyles(2).Height * sngScale * sngSize
             End If
         End With
@@ -475,7 +475,7 @@ Partial Public Class frmMain
 
                 ' Names with 0 before the last digit belong to the first column and take right
                 ' pictures; the rest take left pictures.
-                If .Name Like "*0#" Then
+                If .Name Like MASK_COL_0 Then
 
                     ' An empty file name keeps the current picture and only squares the cell. Tag
                     ' 2 keeps the cell in tmrFromTo sizing.
@@ -547,7 +547,7 @@ Partial Public Class frmMain
 
         ' Searches the program folder and all its subfolders, so any .jpg whose name starts with
         ' the base name is a candidate.
-        Dim files() As String = System.IO.Directory.GetFiles(msAppPath, fn & "*.jpg", System.IO.SearchOption.AllDirectories)
+        Dim files() As String = System.IO.Directory.GetFiles(msAppPath, fn & "*" & EXT_JPG, System.IO.SearchOption.AllDirectories)
         If files Is Nothing Then Return ""
         If files.Length = 0 Then Return ""
 
@@ -572,12 +572,12 @@ Partial Public Class frmMain
 
         ' First-column checkboxes preview right pictures and second-column ones left pictures, the
         ' same split SubRegImage uses for the cells.
-        ffn = ImageFullFileName(chkImage.Tag, "_right_1.jpg")
+        ffn = ImageFullFileName(chkImage.Tag, RIGHT_1_IPJ)
         PanelSubRegImage(chkSubReg00, ffn)
         PanelSubRegImage(chkSubReg01, ffn)
         PanelSubRegImage(chkSubReg02, ffn)
 
-        ffn = ImageFullFileName(chkImage.Tag, "_left_1.jpg")
+        ffn = ImageFullFileName(chkImage.Tag, LEFT_1_IPJ)
         PanelSubRegImage(chkSubReg10, ffn)
         PanelSubRegImage(chkSubReg11, ffn)
         PanelSubRegImage(chkSubReg12, ffn)

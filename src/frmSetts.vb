@@ -10,27 +10,27 @@ Public Class frmSetts
         With btnSound1
             ' Tag holds the bare name without folder or extension; the second argument is the
             ' default used when the key is absent.
-            .Tag = GetINI("Sound1FileName", "Connect", "Settings")
-            .Text = .Tag + ".wav"
+            .Tag = GetINI(KEY_SOUND_1_FILE_NAME, SOUND_1_DEF, SETTINGS)
+            .Text = .Tag + EXT_WAV
         End With
         With btnSound2
-            .Tag = GetINI("Sound2FileName", "AuthDeny", "Settings")
-            .Text = .Tag + ".wav"
+            .Tag = GetINI(KEY_SOUND_2_FILE_NAME, SOUND_2_DEF, SETTINGS)
+            .Text = .Tag + EXT_WAV
         End With
         With btnSoundSer
-            .Tag = GetINI("SoundSerFileName", "Drumroll", "Settings")
-            .Text = .Tag + ".wav"
+            .Tag = GetINI(KEY_SOUND_SER_FILE_NAME, SOUND_SER_DEF, SETTINGS)
+            .Text = .Tag + EXT_WAV
         End With
         With btnSoundEnd
-            .Tag = GetINI("SoundEndFileName", "Otboi", "Settings")
-            .Text = .Tag + ".wav"
+            .Tag = GetINI(KEY_SOUND_END_FILE_NAME, SOUND_END_DEF, SETTINGS)
+            .Text = .Tag + EXT_WAV
         End With
         mbLoad = False
     End Sub
 
     Private Sub btnSound1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSound1.Click
         ' The picker starts from the name held by frmMain, not this dialog's tag.
-        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", frmMain.btnSound1.Tag, gsSoundsPath)
+        Dim sFile As String = frmMain.GetFileName(FILTER_WAV, frmMain.btnSound1.Tag, gsSoundsPath)
         ' An empty result leaves the tag, the text and the settings unchanged.
         If sFile.Length = 0 Then Exit Sub
         btnSound1.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
@@ -38,32 +38,32 @@ Public Class frmSetts
         ' settings at each end of a series or of the exercise.
         frmMain.btnSound1.Tag = btnSound1.Tag
         btnSound1.Text = sFile
-        SetINI("Sound1FileName", btnSound1.Tag, "Settings")
+        SetINI(KEY_SOUND_1_FILE_NAME, btnSound1.Tag, SETTINGS)
     End Sub
 
     Private Sub btnSound2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSound2.Click
-        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", frmMain.btnSound2.Tag, gsSoundsPath)
+        Dim sFile As String = frmMain.GetFileName(FILTER_WAV, frmMain.btnSound2.Tag, gsSoundsPath)
         If sFile.Length = 0 Then Exit Sub
         btnSound2.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
         frmMain.btnSound2.Tag = btnSound2.Tag
         btnSound2.Text = sFile
-        SetINI("Sound2FileName", btnSound2.Tag, "Settings")
+        SetINI(KEY_SOUND_2_FILE_NAME, btnSound2.Tag, SETTINGS)
     End Sub
 
     Private Sub btnSoundSer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSoundSer.Click
-        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", btnSoundSer.Tag, gsSoundsPath)
+        Dim sFile As String = frmMain.GetFileName(FILTER_WAV, btnSoundSer.Tag, gsSoundsPath)
         If sFile.Length = 0 Then Exit Sub
         btnSoundSer.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
         btnSoundSer.Text = sFile
-        SetINI("SoundSerFileName", btnSoundSer.Tag, "Settings")
+        SetINI(KEY_SOUND_SER_FILE_NAME, btnSoundSer.Tag, SETTINGS)
     End Sub
 
     Private Sub btnSoundEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSoundEnd.Click
-        Dim sFile As String = frmMain.GetFileName("Звуковые файлы (*.wav) | *.wav", btnSoundEnd.Tag, gsSoundsPath)
+        Dim sFile As String = frmMain.GetFileName(FILTER_WAV, btnSoundEnd.Tag, gsSoundsPath)
         If sFile.Length = 0 Then Exit Sub
         btnSoundEnd.Tag = System.IO.Path.GetFileNameWithoutExtension(sFile)
         btnSoundEnd.Text = sFile
-        SetINI("SoundEndFileName", btnSoundEnd.Tag, "Settings")
+        SetINI(KEY_SOUND_END_FILE_NAME, btnSoundEnd.Tag, SETTINGS)
     End Sub
 
     Private Sub cmdActSnd1Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSnd1Play.Click
@@ -89,7 +89,7 @@ Public Class frmSetts
     ''' </summary>
     Private Function SoundPlay(ByVal fnPlay As String) As Boolean
         Try
-            My.Computer.Audio.Play(System.IO.Path.Combine(gsSoundsPath, fnPlay + ".wav"), AudioPlayMode.Background)
+            My.Computer.Audio.Play(System.IO.Path.Combine(gsSoundsPath, fnPlay + EXT_WAV), AudioPlayMode.Background)
             Return True
         Catch ex As Exception
         End Try

@@ -51,11 +51,11 @@ Public Class frmSignal
         With frmMain
 
             'Рассчитываем значения в микро- секундах
-            Dim nLenSignal_mcsec As Int32 = ((.nudIntervalPause.Value + .nudIntervalSignal.Value) * 1000) 'микросекунд (/1000)
+            Dim nLenSignal_mcsec As Int32 = ((.nudIntervalPause.Value + .nudIntervalSignal.Value) * SEC_TO_MSEC) 'микросекунд (/1000)
 
             'Заполняем "шапку" и шкалу расчета
             lblSignal.Width = lblSignalVar.Width
-            lblSignal.Text = Format(nLenSignal_mcsec * 0.001D, "0.00")
+            lblSignal.Text = Format(nLenSignal_mcsec * MSEC_TO_SEC, "0.00")
 
             'коэффициенты для перевода длительности сигнала в единицы для построения
             Dim dSignalUnit_mspl As Decimal
@@ -72,7 +72,7 @@ Public Class frmSignal
             If .chkColor1.Checked Then
 
                 ' Midpoint of the delay range. For example, 100..300 ms gives 200000 µs.
-                sngLeft1 = (.nudClrDelFrom1.Value + .nudClrDelTo1.Value) * 1000 / 2
+                sngLeft1 = (.nudClrDelFrom1.Value + .nudClrDelTo1.Value) * SEC_TO_MSEC / 2
 
                 ' The delay bar starts at lblSignalVar.Left with the same scaled width, so the
                 ' duration bar begins where the delay bar ends. For example, 200000 / 4777 ≈ 42
@@ -97,7 +97,7 @@ Public Class frmSignal
 
             If .chkColor2.Checked Then
 
-                sngLeft2 = (.nudClrDelFrom2.Value + .nudClrDelTo2.Value) * 1000 / 2
+                sngLeft2 = (.nudClrDelFrom2.Value + .nudClrDelTo2.Value) * SEC_TO_MSEC / 2
 
                 lblClrDur2.Left = lblSignalVar.Left + sngLeft2 / dSignalUnit_mspl
 
@@ -132,7 +132,7 @@ Public Class frmSignal
             Dim sngLeftS2 As Integer
 
             If .chkSound1.Checked Then
-                sngLeftS1 = (.nudSndDelFrom1.Value + .nudSndDelTo1.Value) * 1000 / 2
+                sngLeftS1 = (.nudSndDelFrom1.Value + .nudSndDelTo1.Value) * SEC_TO_MSEC / 2
 
                 lblSndDur1.Left = lblSignalVar.Left + sngLeftS1 / dSignalUnit_mspl
 
@@ -140,7 +140,7 @@ Public Class frmSignal
                 LabelWidth(lblSndDel1, .nudSndDelFrom1, .nudSndDelTo1, dSignalUnit_mspl)
 
                 'Звук 1 (only Sound)
-                If .btnSpk1.ImageKey.Equals("SysSpk") Then
+                If .btnSpk1.ImageKey.Equals(SYS_SPK) Then
                     ' The duration bar is drawn only when the speaker image key is "SysSpk".
                     ' Otherwise it is collapsed.
                     LabelWidth(lblSndDur1, .nudSndDurFrom1, .nudSndDurTo1, dSignalUnit_mspl)
@@ -158,7 +158,7 @@ Public Class frmSignal
             End If
 
             If .chkSound2.Checked Then
-                sngLeftS2 = (.nudSndDelFrom2.Value + .nudSndDelTo2.Value) * 1000 / 2
+                sngLeftS2 = (.nudSndDelFrom2.Value + .nudSndDelTo2.Value) * SEC_TO_MSEC / 2
 
                 lblSndDur2.Left = lblSignalVar.Left + sngLeftS2 / dSignalUnit_mspl
 
@@ -166,7 +166,7 @@ Public Class frmSignal
                 LabelWidth(lblSndDel2, .nudSndDelFrom2, .nudSndDelTo2, dSignalUnit_mspl)
 
                 'Звук 2 (only Sound)
-                If .btnSpk2.ImageKey.Equals("SysSpk") Then
+                If .btnSpk2.ImageKey.Equals(SYS_SPK) Then
                     LabelWidth(lblSndDur2, .nudSndDurFrom2, .nudSndDurTo2, dSignalUnit_mspl)
                 Else
                     LabelWidth(lblSndDur2, Nothing, Nothing, 0)
@@ -208,15 +208,15 @@ Public Class frmSignal
 
             Else '2 параметр задан
 
-                Dim dWidthFrom_mcsec As Integer = nudFrom.Value * 1000 'микросекунд (/1000), до наименьшей величины разрешения экрана
-                Dim dWidthTo_mcsec As Integer = nudTo.Value * 1000 'микросекунд (/1000), до наименьшей величины разрешения экрана
+                Dim dWidthFrom_mcsec As Integer = nudFrom.Value * SEC_TO_MSEC 'микросекунд (/1000), до наименьшей величины разрешения экрана
+                Dim dWidthTo_mcsec As Integer = nudTo.Value * SEC_TO_MSEC 'микросекунд (/1000), до наименьшей величины разрешения экрана
 
                 .Width = (dWidthFrom_mcsec + dWidthTo_mcsec) / 2 / dSignalUnit_mspl
 
                 If dWidthFrom_mcsec = dWidthTo_mcsec Then
-                    .Text = Format(dWidthFrom_mcsec * 0.001D, "0.00")
+                    .Text = Format(dWidthFrom_mcsec * MSEC_TO_SEC, "0.00")
                 Else
-                    .Text = Format(dWidthFrom_mcsec * 0.001D, "0.00") & "..." & Format(dWidthTo_mcsec * 0.001D, "0.00")
+                    .Text = Format(dWidthFrom_mcsec * MSEC_TO_SEC, "0.00") & "..." & Format(dWidthTo_mcsec * MSEC_TO_SEC, "0.00")
                 End If
 
             End If
@@ -233,12 +233,12 @@ Public Class frmSignal
             If (lblDur1.Left + lblDur1.Width) <= lblDur2.Left Then
                 .Left = lblDur1.Left + lblDur1.Width
                 .Width = lblDur2.Left - (lblDur1.Left + lblDur1.Width)
-                .Text = Format(.Width * dSignalUnit_mspl * 0.001D, "0.00")
+                .Text = Format(.Width * dSignalUnit_mspl * MSEC_TO_SEC, "0.00")
 
             ElseIf (lblDur2.Left + lblDur2.Width) <= lblDur1.Left Then
                 .Left = lblDur2.Left + lblDur2.Width
                 .Width = lblDur1.Left - (lblDur2.Left + lblDur2.Width)
-                .Text = Format(.Width * dSignalUnit_mspl * 0.001D, "0.00")
+                .Text = Format(.Width * dSignalUnit_mspl * MSEC_TO_SEC, "0.00")
             Else
                 .Left = lblSignalVar.Left
                 .Width = 1
