@@ -5,13 +5,13 @@ Partial Public Class frmMain
 
     Private Function RemainMinutesText() As String
         Dim s1 As String
-        Dim iSec = miArrIntervals(I_TIME, miNextSignal) * MSEC_TO_SEC
+        Dim dTotalSec = miArrIntervals(I_TIME, miNextSignal) * MSEC_TO_SEC
         ' Convert.ToInt64 rounds to nearest, so the quotient can be one minute too many; the next
         ' line steps it back. Example: 119.7 s rounds to 120, giving 2 min, corrected to 1 min and
         ' 59.7 s.
-        Dim iMin As Integer = Convert.ToInt64(iSec) \ MIN_TO_SEC
-        If iMin > iSec / MIN_TO_SEC Then iMin -= 1
-        Dim dSec As Decimal = iSec - iMin * MIN_TO_SEC
+        Dim iMin As Integer = Convert.ToInt64(dTotalSec) \ MIN_TO_SEC
+        If iMin > dTotalSec / MIN_TO_SEC Then iMin -= 1
+        Dim dSec As Decimal = dTotalSec - iMin * MIN_TO_SEC
         ' Whole seconds are shown without a decimal when the tenths digit rounds to zero: 12.04
         ' shows as 12, 12.3 stays 12.3.
         If Decimal.Compare(Decimal.Round(dSec, 1, MidpointRounding.ToEven), Decimal.Round(dSec, 0, MidpointRounding.ToEven)) = 0 Then
@@ -145,61 +145,61 @@ Partial Public Class frmMain
     End Function
 
     Private Sub FillingIntervals(Optional ByVal bIntervalChange As Boolean = False)
-        Dim lIntervalPause As Decimal = nudIntervalPause.Value * SEC_TO_MSEC,
-            lIntervalSignal As Decimal = nudIntervalSignal.Value * SEC_TO_MSEC, lIntervalMin As Int32
-        Dim I As Integer = 0, I_SIGNAL As Integer = 0, I_TIMES As Integer = 0
+        Dim dIntervalPause As Decimal = nudIntervalPause.Value * SEC_TO_MSEC,
+            dIntervalSignal As Decimal = nudIntervalSignal.Value * SEC_TO_MSEC, iIntervalMin As Int32
+        Dim I As Integer = 0, iLastSignal As Integer = 0, iTotal_ms As Integer = 0
         Select Case True
             Case rbSignals.Checked
                 ' With bIntervalChange the existing count is kept and only the gaps are redrawn,
                 ' so the array must already reach column miNextSignal.
                 If bIntervalChange Then
-                    I_SIGNAL = miNextSignal
+                    iLastSignal = miNextSignal
                 Else
                     ' The Decimal result is rounded to Integer with ties to even: 7.5 gives 8, 6.5
                     ' gives 6.
-                    I_SIGNAL = CountFromTo(nudSignalsFrom, nudSignalsTo, btnSignalsLER)
-                    ReDim miArrIntervals(I_INTERVAL, I_SIGNAL)
+                    iLastSignal = CountFromTo(nudSignalsFrom, nudSignalsTo, btnSignalsLER)
+                    ReDim miArrIntervals(I_INTERVAL, iLastSignal)
                 End If
-                For I = 1 To I_SIGNAL
+                For I = 1 To iLastSignal
                     ' Each gap is the pause plus a random share of the signal interval: pause 2 s
                     ' and signal 3 s give 2000 up to 5000 ms.
-                    miArrIntervals(I_INTERVAL, I) = lIntervalPause +
-                        lIntervalSignal * Rnd()
+                    miArrIntervals(I_INTERVAL, I) = dIntervalPause +
+                        dIntervalSignal * Rnd()
                     miArrIntervals(I_TIME, I) = miArrIntervals(I_TIME, I - 1) + miArrIntervals(I_INTERVAL, I)
                 Next
                 If Not bIntervalChange Then miNextSignal = I - 1
 
             Case rbMinutes.Checked
 
-                lIntervalMin = lIntervalPause
+                iIntervalMin = dIntervalPause
                 With Me
-                    I_TIMES = 0
+                    iTotal_ms = 0
 
                     If bIntervalChange Then
-                        I_TIMES = miArrIntervals(I_TIME, miNextSignal)
+                        iTotal_ms = miArrIntervals(I_TIME, miNextSignal)
                     Else
                         ' Minutes to milliseconds: 5 min gives 300000.
-                        I_TIMES = CountFromTo(nudMinutesFrom, nudMinutesTo, btnMinutesLER) * MIN_TO_MSEC 'объём
+                        iTotal_ms = CountFromTo(nudMinutesFrom, nudMinutesTo, btnMinutesLER) * MIN_TO_MSEC 'объём
                     End If
 
                     ' The pause is the shortest possible gap, so total divided by pause bounds the
                     ' column count: 300000 ms with a 2 s pause gives 150. The pause must be above
                     ' zero.
-                    I_SIGNAL = I_TIMES / lIntervalMin
-                    ReDim miArrIntervals(I_INTERVAL, I_SIGNAL)
+                    iLastSignal = iTotal_ms / iIntervalMin
+                    ReDim miArrIntervals(I_INTERVAL, iLastSignal)
                     miArrIntervals(I_INTERVAL, 0) = 0
                     miArrIntervals(I_TIME, 0) = 0
                     ' Kept when no column passes the total, e.g. with no signal time every gap is the pause.
-                    miNextSignal = I_SIGNAL
-                    For I = 1 To I_SIGNAL
-                        miArrIntervals(I_INTERVAL, I) = lIntervalPause +
-                            lIntervalSignal * Rnd()
+                    miNextSignal = iLastSignal
+                    For I = 1 To iLastSignal
+                        miArrIntervals(I_INTERVAL, I) = dIntervalPause +
+                            dIntervalSignal * Rnd()
                         miArrIntervals(I_TIME, I) = miArrIntervals(I_TIME, I - 1) + miArrIntervals(I_INTERVAL, I)
                         ' The first column past the total is dropped, and the kept last column is
                         ' set to exactly the total before the array shrinks.
-                        If miArrIntervals(I_TIME, I) > I_TIMES Then
+                        If miArrIntervals(I_TIME, I) > iTotal_ms Then
                             miNextSignal = I - 1
-                            miArrIntervals(I_TIME, miNextSignal) = I_TIMES
+                            miArrIntervals(I_TIME, miNextSignal) = iTotal_ms
                             ReDim Preserve miArrIntervals(I_INTERVAL, miNextSignal)
                             Exit For
                         End If
@@ -227,10 +227,10 @@ Partial Public Class frmMain
     ''' new limit is lowered before the maximum shrinks.
     ''' </summary>
     Private Sub MaximumCorrection(ByVal oNumericUpDown As NumericUpDown)
-        Dim dDecimal As Decimal = nudIntervalPause.Value
+        Dim dPause As Decimal = nudIntervalPause.Value
         With oNumericUpDown
-            If dDecimal < .Maximum And dDecimal < .Value Then .Value = dDecimal
-            .Maximum = dDecimal
+            If dPause < .Maximum And dPause < .Value Then .Value = dPause
+            .Maximum = dPause
         End With
     End Sub
 

@@ -151,7 +151,7 @@ Partial Public Class frmMain
         PanelSubRegsImages()
 
         Try
-            nudIntervalPause.Value = GetINI(KEY_INTERVAL_SILIENCE, KEY_INTERVAL_SILIENCE_DEF, "")
+            nudIntervalPause.Value = GetINI(KEY_INTERVAL_SILENCE, KEY_INTERVAL_SILENCE_DEF, "")
         Catch ex As Exception
             nudIntervalPause.Value = 1
         End Try
@@ -256,7 +256,7 @@ Partial Public Class frmMain
         cmdStop_Click(cmdStop, Nothing)
     End Sub
 
-    Private Sub mnuhowSignal_Click(sender As Object, e As EventArgs) Handles mnuhowSignal.Click
+    Private Sub mnuShowSignal_Click(sender As Object, e As EventArgs) Handles mnuShowSignal.Click
         Try
             ' A second menu click closes the signal window instead of opening it again.
             If frmSignal.Visible Then

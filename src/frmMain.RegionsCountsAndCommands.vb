@@ -65,20 +65,20 @@ Partial Public Class frmMain
         ' The scrollbar value is the combined share of the outer rows. E.g. value 67 → middle 33,
         ' outer rows 33.5 each; value 20 → middle 80, outer 10 each. The three heights always sum
         ' to 100.
-        Dim iMiddle As Single = 100 - vsbMiddleSubRegSize.Value
-        tlpRegsSignal.RowStyles(1).Height = iMiddle
-        tlpRegsSignal.RowStyles(0).Height = (100 - iMiddle) / 2
-        tlpRegsSignal.RowStyles(2).Height = (100 - iMiddle) / 2
+        Dim sngMiddle As Single = 100 - vsbMiddleSubRegSize.Value
+        tlpRegsSignal.RowStyles(1).Height = sngMiddle
+        tlpRegsSignal.RowStyles(0).Height = (100 - sngMiddle) / 2
+        tlpRegsSignal.RowStyles(2).Height = (100 - sngMiddle) / 2
 
-        tlpRegions.RowStyles(1).Height = iMiddle
-        tlpRegions.RowStyles(0).Height = (100 - iMiddle) / 2
-        tlpRegions.RowStyles(2).Height = (100 - iMiddle) / 2
+        tlpRegions.RowStyles(1).Height = sngMiddle
+        tlpRegions.RowStyles(0).Height = (100 - sngMiddle) / 2
+        tlpRegions.RowStyles(2).Height = (100 - sngMiddle) / 2
 
         ToolTip1.SetToolTip(vsbMiddleSubRegSize, "Высота средней области окна — " _
-            & iMiddle.ToString & S1_PROC)
+            & sngMiddle.ToString & S1_PROC)
 
         ' Checked exactly when the middle row is one third, i.e. scrollbar value 67.
-        chkMiddleSubReg.Checked = iMiddle = 33
+        chkMiddleSubReg.Checked = sngMiddle = 33
 
         If IsFormLoad(Me, mbLoad) Then Exit Sub
 
@@ -118,19 +118,19 @@ Partial Public Class frmMain
 
         ' Column 0 takes the scrollbar value, column 1 the rest. E.g. 30 → 30 / 70; 50 centers the
         ' split.
-        Dim iCenter As Single = hsbCenterSubRegSize.Value
+        Dim sngCenter As Single = hsbCenterSubRegSize.Value
 
-        tlpRegsSignal.ColumnStyles(0).Width = iCenter
-        tlpRegsSignal.ColumnStyles(1).Width = 100 - iCenter
+        tlpRegsSignal.ColumnStyles(0).Width = sngCenter
+        tlpRegsSignal.ColumnStyles(1).Width = 100 - sngCenter
 
-        tlpRegions.ColumnStyles(0).Width = iCenter
-        tlpRegions.ColumnStyles(1).Width = 100 - iCenter
+        tlpRegions.ColumnStyles(0).Width = sngCenter
+        tlpRegions.ColumnStyles(1).Width = 100 - sngCenter
 
         ToolTip1.SetToolTip(hsbCenterSubRegSize, "Смещение середины окна — " _
-            & iCenter.ToString & S1_PROC)
+            & sngCenter.ToString & S1_PROC)
 
         ' Checked exactly when the split is centered at 50.
-        chkCenterSubReg.Checked = iCenter = 50
+        chkCenterSubReg.Checked = sngCenter = 50
 
         If IsFormLoad(Me, mbLoad) Then Exit Sub
 
@@ -589,35 +589,35 @@ Partial Public Class frmMain
 
     Private Sub RemainTexts()
 
-        Dim mbLastSeries As Boolean = False
+        Dim bLastSeries As Boolean = False
 
-        Dim clrForgotten As Drawing.Color = New Drawing.Color()
+        Dim clrRemain As Drawing.Color = New Drawing.Color()
         With lblRemainSeries
             .Text = RemainSeriesText()
             ' The last series is detected by comparing the displayed text with LAST_SERIES and is
             ' flagged in red.
-            mbLastSeries = .Text.Equals(LAST_SERIES)
+            bLastSeries = .Text.Equals(LAST_SERIES)
         End With
-        If mbLastSeries Then
-            clrForgotten = Drawing.Color.Red
+        If bLastSeries Then
+            clrRemain = Drawing.Color.Red
         Else
             ' The system colour is looked up by name so normal text follows the Windows theme.
-            clrForgotten = Drawing.Color.FromName("ControlText")
+            clrRemain = Drawing.Color.FromName("ControlText")
         End If
-        lblRemainSeries.ForeColor = clrForgotten
-        fraRemainSeries.ForeColor = clrForgotten
+        lblRemainSeries.ForeColor = clrRemain
+        fraRemainSeries.ForeColor = clrRemain
 
         With lblRemainSignals
             .Text = RemainSignalsText()
-            .ForeColor = clrForgotten
+            .ForeColor = clrRemain
         End With
 
         With lblRemainMinutes
             .Text = RemainMinutesText()
-            .ForeColor = clrForgotten
+            .ForeColor = clrRemain
         End With
 
-        fraRemain.ForeColor = clrForgotten
+        fraRemain.ForeColor = clrRemain
     End Sub
 
     Private Function RemainSignalsText() As String

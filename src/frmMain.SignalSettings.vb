@@ -422,7 +422,7 @@ Handles nudClrDelFrom1.ValueChanged, nudClrDelFrom2.ValueChanged, _
         ' True whenever the start button's caption is anything other than CMD_START.
         FillingIntervals(Not cmdStart.Text.Equals(CMD_START))
         Select Case True
-            Case sender Is nudIntervalPause : SetINI(KEY_INTERVAL_SILIENCE, nudIntervalPause.Value.ToString, "")
+            Case sender Is nudIntervalPause : SetINI(KEY_INTERVAL_SILENCE, nudIntervalPause.Value.ToString, "")
             Case sender Is nudIntervalSignal : SetINI(KEY_INTERVAL_SIGNAL, nudIntervalSignal.Value.ToString, "")
         End Select
     End Sub

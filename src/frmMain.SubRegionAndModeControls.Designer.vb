@@ -20,7 +20,7 @@ Partial Class frmMain
     Friend WithEvents lblColorDuration2 As System.Windows.Forms.Label
     Friend WithEvents tmr As System.Windows.Forms.Timer
     Friend WithEvents lblPlus As System.Windows.Forms.Label
-    Friend WithEvents mnuhowSignal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowSignal As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnClrDurLER1 As System.Windows.Forms.Button
     Friend WithEvents btnClrDurLER2 As System.Windows.Forms.Button
     Friend WithEvents btnSndDelLER1 As System.Windows.Forms.Button

@@ -13,31 +13,31 @@ Partial Public Class frmMain
         Dim diff_ms As Integer = Now_Milliseconds() - mStart_ms ' протекшее время с начала перехода
         ' tmrFromTo.Tag holds the transition length in milliseconds; e.g. 300 ms elapsed of 600
         ' gives 0.5.
-        Dim decRnd As Decimal = diff_ms / tmrFromTo.Tag
+        Dim decFraction As Decimal = diff_ms / tmrFromTo.Tag
 
         ' A negative or past-the-end fraction ends the transition: cells go back to the start size
         ' with the first pictures and the timer stops.
-        If decRnd < 0 Or decRnd > 1 Then
+        If decFraction < 0 Or decFraction > 1 Then
 
             Dim sngSize As Single = nudSizeFrom.Value / 100
 
             ' Only cells with Tag above zero take part: picked cells (1) and cells squared without
             ' a new picture (2). Cells with Tag 0 are left as they are.
-            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
-            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
-            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
-            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
-            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
-            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, RIGHT_1_IPJ, LEFT_1_IPJ)
+            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, RIGHT_1_JPG, LEFT_1_JPG)
+            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, RIGHT_1_JPG, LEFT_1_JPG)
+            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, RIGHT_1_JPG, LEFT_1_JPG)
+            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, RIGHT_1_JPG, LEFT_1_JPG)
+            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, RIGHT_1_JPG, LEFT_1_JPG)
+            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, RIGHT_1_JPG, LEFT_1_JPG)
 
             tmrFromTo.Enabled = False
             tmrFromTo.Interval = 1
 
-        ElseIf decRnd < 0.66D Then
+        ElseIf decFraction < 0.66D Then
 
             ' Linear growth over the first 66 %; e.g. from 50 to 100 at 0.5 gives 0.5 + 0.5 × 0.5
             ' = 0.75. At 0.66 the size is 0.83, after which it jumps to the end size.
-            Dim sngSize As Single = nudSizeFrom.Value / 100 + (nudSizeTo.Value - nudSizeFrom.Value) / 100 * decRnd
+            Dim sngSize As Single = nudSizeFrom.Value / 100 + (nudSizeTo.Value - nudSizeFrom.Value) / 100 * decFraction
 
             If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize)
             If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize)
@@ -48,17 +48,17 @@ Partial Public Class frmMain
 
             lblColorDuration1.Text = diff_ms.ToString
 
-        ElseIf decRnd <= 1 Then
+        ElseIf decFraction <= 1 Then
 
             ' From 0.66 up to 1 the cells hold the end size with the second pictures.
             Dim sngSize As Single = nudSizeTo.Value / 100
 
-            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
-            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
-            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
-            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
-            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
-            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ)
+            If picSubReg00.Tag > 0 Then SubRegSize(picSubReg00, sngSize, RIGHT_2_JPG, LEFT_2_JPG)
+            If picSubReg01.Tag > 0 Then SubRegSize(picSubReg01, sngSize, RIGHT_2_JPG, LEFT_2_JPG)
+            If picSubReg02.Tag > 0 Then SubRegSize(picSubReg02, sngSize, RIGHT_2_JPG, LEFT_2_JPG)
+            If picSubReg10.Tag > 0 Then SubRegSize(picSubReg10, sngSize, RIGHT_2_JPG, LEFT_2_JPG)
+            If picSubReg11.Tag > 0 Then SubRegSize(picSubReg11, sngSize, RIGHT_2_JPG, LEFT_2_JPG)
+            If picSubReg12.Tag > 0 Then SubRegSize(picSubReg12, sngSize, RIGHT_2_JPG, LEFT_2_JPG)
 
             lblColorDuration1.Text = diff_ms.ToString
 
@@ -95,7 +95,7 @@ Partial Public Class frmMain
             ' unchanged.
             If nudEndValue IsNot Nothing Then
 
-                Dim decRnd As Decimal
+                Dim decFraction As Decimal
 
                 Select Case btnLER.Text
 
@@ -103,8 +103,8 @@ Partial Public Class frmMain
 
                     Case LINEAR
                         ' Линейная функция от количества серий, пока линейно - остаток серий(2) делим на количество серий в начале сеанса(1).
-                        decRnd = (miStartSeries - miRemainSeries) / miStartSeries
-                        iInterval = iInterval + (nudEndValue.Value - nudValue.Value) * decRnd * SEC_TO_MSEC
+                        decFraction = (miStartSeries - miRemainSeries) / miStartSeries
+                        iInterval = iInterval + (nudEndValue.Value - nudValue.Value) * decFraction * SEC_TO_MSEC
 
                     Case RANDOM
                         ' Случайный интервал
@@ -239,7 +239,7 @@ Partial Public Class frmMain
                     picSubReg.BackColor = btnColor.BackColor
                     ' In flash mode pictures show only for the lit colour btnColor1.
                     If chkImage.Checked And btnColor Is btnColor1 Then
-                        SubRegSize(picSubReg, sngSize, RIGHT_2_IPJ, LEFT_2_IPJ, btnColor)
+                        SubRegSize(picSubReg, sngSize, RIGHT_2_JPG, LEFT_2_JPG, btnColor)
                     Else
                         SubRegSize(picSubReg, sngSize)
                         picSubReg.Image = Nothing
@@ -252,7 +252,7 @@ Partial Public Class frmMain
                     If btnColor Is btnWindowColor Then
                         ' Фон окна
                         picSubReg.BackColor = btnColor1.BackColor
-                        SubRegSize(picSubReg, nudSizeFrom.Value / 100, RIGHT_1_IPJ, LEFT_1_IPJ, btnColor1)
+                        SubRegSize(picSubReg, nudSizeFrom.Value / 100, RIGHT_1_JPG, LEFT_1_JPG, btnColor1)
                     Else
                         ' Радно-кнопочная подсветка
                         picSubReg.BackColor = btnColor.BackColor
@@ -330,56 +330,55 @@ Partial Public Class frmMain
     ' По столбцам
     Private Sub AddFractions2()
 
-        Dim iNumerator As Integer = 0 ' Числить
-        Dim iDenominator As Integer = 0 ' Знаминатель
+        Dim iNumerator As Integer = 0 ' Числитель
+        Dim iDenominator As Integer = 0 ' Знаменатель
 
-        iNumerator += IIf(chkSubReg00.Checked Or chkSubReg01.Checked Or chkSubReg02.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg10.Checked Or chkSubReg11.Checked Or chkSubReg12.Checked, 1, 0)
-        AddFraction(chkSubReg00, iDenominator, iNumerator, chkSubReg01, chkSubReg02)
-        AddFraction(chkSubReg10, iDenominator, iNumerator, chkSubReg11, chkSubReg12)
+        iDenominator += IIf(chkSubReg00.Checked Or chkSubReg01.Checked Or chkSubReg02.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg10.Checked Or chkSubReg11.Checked Or chkSubReg12.Checked, 1, 0)
+        AddFraction(chkSubReg00, iNumerator, iDenominator, chkSubReg01, chkSubReg02)
+        AddFraction(chkSubReg10, iNumerator, iDenominator, chkSubReg11, chkSubReg12)
 
     End Sub
 
     ' По строкам
     Private Sub AddFractions3()
 
-        Dim iNumerator As Integer = 0 ' Числить
-        Dim iDenominator As Integer = 0 ' Знаминатель
+        Dim iNumerator As Integer = 0 ' Числитель
+        Dim iDenominator As Integer = 0 ' Знаменатель
 
-        iNumerator += IIf(chkSubReg00.Checked Or chkSubReg10.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg01.Checked Or chkSubReg11.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg02.Checked Or chkSubReg12.Checked, 1, 0)
-        AddFraction(chkSubReg00, iDenominator, iNumerator, chkSubReg10)
-        AddFraction(chkSubReg01, iDenominator, iNumerator, chkSubReg11)
-        AddFraction(chkSubReg02, iDenominator, iNumerator, chkSubReg12)
+        iDenominator += IIf(chkSubReg00.Checked Or chkSubReg10.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg01.Checked Or chkSubReg11.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg02.Checked Or chkSubReg12.Checked, 1, 0)
+        AddFraction(chkSubReg00, iNumerator, iDenominator, chkSubReg10)
+        AddFraction(chkSubReg01, iNumerator, iDenominator, chkSubReg11)
+        AddFraction(chkSubReg02, iNumerator, iDenominator, chkSubReg12)
 
     End Sub
 
     Private Sub AddFractions4()
 
-        Dim iNumerator As Integer = 0 ' Числить
-        Dim iDenominator As Integer = 0 ' Знаминатель
+        Dim iNumerator As Integer = 0 ' Числитель
+        Dim iDenominator As Integer = 0 ' Знаменатель
 
-        iNumerator += IIf(chkSubReg00.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg01.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg02.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg10.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg11.Checked, 1, 0)
-        iNumerator += IIf(chkSubReg12.Checked, 1, 0)
-        AddFraction(chkSubReg00, iDenominator, iNumerator)
-        AddFraction(chkSubReg01, iDenominator, iNumerator)
-        AddFraction(chkSubReg02, iDenominator, iNumerator)
-        AddFraction(chkSubReg10, iDenominator, iNumerator)
-        AddFraction(chkSubReg11, iDenominator, iNumerator)
-        AddFraction(chkSubReg12, iDenominator, iNumerator)
+        iDenominator += IIf(chkSubReg00.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg01.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg02.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg10.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg11.Checked, 1, 0)
+        iDenominator += IIf(chkSubReg12.Checked, 1, 0)
+        AddFraction(chkSubReg00, iNumerator, iDenominator)
+        AddFraction(chkSubReg01, iNumerator, iDenominator)
+        AddFraction(chkSubReg02, iNumerator, iDenominator)
+        AddFraction(chkSubReg10, iNumerator, iDenominator)
+        AddFraction(chkSubReg11, iNumerator, iDenominator)
+        AddFraction(chkSubReg12, iNumerator, iDenominator)
 
     End Sub
 
     ''' <summary>
-    ''' Callers pass their zero counter in the iNumerator slot and the group count in the
-    ''' iDenominator slot, so the ByRef counter rises only for groups with a checked cell. Tags come
-    ''' out as 1/n, 2/n and so on; e.g. rows 0 and 2 checked in AddFractions3 give "1/2", "" and
-    ''' "2/2".
+    ''' The ByRef numerator rises only for groups with a checked cell, and the denominator is the
+    ''' number of such groups. Tags come out as 1/n, 2/n and so on; e.g. rows 0 and 2 checked in
+    ''' AddFractions3 give "1/2", "" and "2/2".
     ''' </summary>
     Private Sub AddFraction(ByRef chkSubReg1 As CheckBox,
                             ByRef iNumerator As Integer,
@@ -572,12 +571,12 @@ Partial Public Class frmMain
 
         ' First-column checkboxes preview right pictures and second-column ones left pictures, the
         ' same split SubRegImage uses for the cells.
-        ffn = ImageFullFileName(chkImage.Tag, RIGHT_1_IPJ)
+        ffn = ImageFullFileName(chkImage.Tag, RIGHT_1_JPG)
         PanelSubRegImage(chkSubReg00, ffn)
         PanelSubRegImage(chkSubReg01, ffn)
         PanelSubRegImage(chkSubReg02, ffn)
 
-        ffn = ImageFullFileName(chkImage.Tag, LEFT_1_IPJ)
+        ffn = ImageFullFileName(chkImage.Tag, LEFT_1_JPG)
         PanelSubRegImage(chkSubReg10, ffn)
         PanelSubRegImage(chkSubReg11, ffn)
         PanelSubRegImage(chkSubReg12, ffn)
@@ -609,12 +608,12 @@ Partial Public Class frmMain
 
 #Region "Interface"
 
-    Private Sub SystemConsoleBeep(ByVal iFraquency_Hertz As Integer,
+    Private Sub SystemConsoleBeep(ByVal iFrequency_Hertz As Integer,
                                   ByVal iDuration_msec As Integer)
 
         ' Console.Beep throws when the frequency is outside 37 to 32767 Hz or the duration is not
         ' positive.
-        Console.Beep(iFraquency_Hertz, iDuration_msec)
+        Console.Beep(iFrequency_Hertz, iDuration_msec)
 
     End Sub
 

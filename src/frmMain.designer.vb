@@ -115,7 +115,7 @@ Partial Class frmMain
         Me.mnuCmd = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCmdStart = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCmdStop = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuhowSignal = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShowSignal = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetts = New System.Windows.Forms.ToolStripMenuItem()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.tmrColorDuration2 = New System.Windows.Forms.Timer(Me.components)
@@ -1325,7 +1325,7 @@ Partial Class frmMain
         '
         'mnuMain
         '
-        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuCmd, Me.mnuhowSignal, Me.mnuSetts})
+        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuCmd, Me.mnuShowSignal, Me.mnuSetts})
         Me.mnuMain.Location = New System.Drawing.Point(0, 0)
         Me.mnuMain.Name = "mnuMain"
         Me.mnuMain.Size = New System.Drawing.Size(1117, 24)
@@ -1368,11 +1368,11 @@ Partial Class frmMain
         Me.mnuCmdStop.Size = New System.Drawing.Size(135, 22)
         Me.mnuCmdStop.Text = "С&топ"
         '
-        'mnuhowSignal
+        'mnuShowSignal
         '
-        Me.mnuhowSignal.Name = "mnuhowSignal"
-        Me.mnuhowSignal.Size = New System.Drawing.Size(84, 20)
-        Me.mnuhowSignal.Text = "Окно &Сигнал"
+        Me.mnuShowSignal.Name = "mnuShowSignal"
+        Me.mnuShowSignal.Size = New System.Drawing.Size(84, 20)
+        Me.mnuShowSignal.Text = "Окно &Сигнал"
         '
         'mnuSetts
         '

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Draws the stimulus timeline to scale. Every bar is measured from lblSignalVar.Left, and every
-''' time is converted to microseconds before it is scaled to pixels.
+''' time is converted to milliseconds before it is scaled to pixels.
 ''' </summary>
 Public Class frmSignal
 
@@ -50,34 +50,34 @@ Public Class frmSignal
 
         With frmMain
 
-            'Рассчитываем значения в микро- секундах
-            Dim nLenSignal_mcsec As Int32 = ((.nudIntervalPause.Value + .nudIntervalSignal.Value) * SEC_TO_MSEC) 'микросекунд (/1000)
+            'Рассчитываем значения в миллисекундах
+            Dim nLenSignal_ms As Int32 = ((.nudIntervalPause.Value + .nudIntervalSignal.Value) * SEC_TO_MSEC) 'миллисекунд
 
             'Заполняем "шапку" и шкалу расчета
             lblSignal.Width = lblSignalVar.Width
-            lblSignal.Text = Format(nLenSignal_mcsec * MSEC_TO_SEC, "0.00")
+            lblSignal.Text = Format(nLenSignal_ms * MSEC_TO_SEC, "0.00")
 
             'коэффициенты для перевода длительности сигнала в единицы для построения
             Dim dSignalUnit_mspl As Decimal
 
-            ' Microseconds per pixel. For example, pause 1000 ms plus signal 2000 ms over 628 px
-            ' gives 3000000 / 628 ≈ 4777.
-            dSignalUnit_mspl = nLenSignal_mcsec / lblSignalVar.Width
+            ' Milliseconds per pixel. For example, pause 1000 ms plus signal 2000 ms over 628 px
+            ' gives 3000 / 628 ≈ 4.777.
+            dSignalUnit_mspl = nLenSignal_ms / lblSignalVar.Width
 
             'Цвет 1
-            Dim sngLeft1 As Integer
+            Dim iLeft1 As Integer
 
-            Dim sngLeft2 As Integer
+            Dim iLeft2 As Integer
 
             If .chkColor1.Checked Then
 
-                ' Midpoint of the delay range. For example, 100..300 ms gives 200000 µs.
-                sngLeft1 = (.nudClrDelFrom1.Value + .nudClrDelTo1.Value) * SEC_TO_MSEC / 2
+                ' Midpoint of the delay range. For example, 100..300 ms gives 200 ms.
+                iLeft1 = (.nudClrDelFrom1.Value + .nudClrDelTo1.Value) * SEC_TO_MSEC / 2
 
                 ' The delay bar starts at lblSignalVar.Left with the same scaled width, so the
-                ' duration bar begins where the delay bar ends. For example, 200000 / 4777 ≈ 42
+                ' duration bar begins where the delay bar ends. For example, 200 / 4.777 ≈ 42
                 ' px.
-                lblClrDur1.Left = lblSignalVar.Left + sngLeft1 / dSignalUnit_mspl
+                lblClrDur1.Left = lblSignalVar.Left + iLeft1 / dSignalUnit_mspl
 
                 'Цвет 1 (delay Color)
                 LabelWidth(lblClrDel1, .nudClrDelFrom1, .nudClrDelTo1, dSignalUnit_mspl)
@@ -97,9 +97,9 @@ Public Class frmSignal
 
             If .chkColor2.Checked Then
 
-                sngLeft2 = (.nudClrDelFrom2.Value + .nudClrDelTo2.Value) * SEC_TO_MSEC / 2
+                iLeft2 = (.nudClrDelFrom2.Value + .nudClrDelTo2.Value) * SEC_TO_MSEC / 2
 
-                lblClrDur2.Left = lblSignalVar.Left + sngLeft2 / dSignalUnit_mspl
+                lblClrDur2.Left = lblSignalVar.Left + iLeft2 / dSignalUnit_mspl
 
                 'Цвет 2 (delay Color)
                 LabelWidth(lblClrDel2, .nudClrDelFrom2, .nudClrDelTo2, dSignalUnit_mspl)
@@ -121,20 +121,20 @@ Public Class frmSignal
             If lblBetweenClr.Visible Then
                 ' This must run after both colour bars have been placed and sized, because it
                 ' reads their Left and Width.
-                LabelBeteewn(lblClrDur1, lblClrDur2, lblBetweenClr, dSignalUnit_mspl)
+                LabelBetween(lblClrDur1, lblClrDur2, lblBetweenClr, dSignalUnit_mspl)
             End If
 
 
             'Звук 1
-            Dim sngLeftS1 As Integer
+            Dim iLeftS1 As Integer
 
             'Звук 2
-            Dim sngLeftS2 As Integer
+            Dim iLeftS2 As Integer
 
             If .chkSound1.Checked Then
-                sngLeftS1 = (.nudSndDelFrom1.Value + .nudSndDelTo1.Value) * SEC_TO_MSEC / 2
+                iLeftS1 = (.nudSndDelFrom1.Value + .nudSndDelTo1.Value) * SEC_TO_MSEC / 2
 
-                lblSndDur1.Left = lblSignalVar.Left + sngLeftS1 / dSignalUnit_mspl
+                lblSndDur1.Left = lblSignalVar.Left + iLeftS1 / dSignalUnit_mspl
 
                 'Звук 1 (delay Sound)
                 LabelWidth(lblSndDel1, .nudSndDelFrom1, .nudSndDelTo1, dSignalUnit_mspl)
@@ -158,9 +158,9 @@ Public Class frmSignal
             End If
 
             If .chkSound2.Checked Then
-                sngLeftS2 = (.nudSndDelFrom2.Value + .nudSndDelTo2.Value) * SEC_TO_MSEC / 2
+                iLeftS2 = (.nudSndDelFrom2.Value + .nudSndDelTo2.Value) * SEC_TO_MSEC / 2
 
-                lblSndDur2.Left = lblSignalVar.Left + sngLeftS2 / dSignalUnit_mspl
+                lblSndDur2.Left = lblSignalVar.Left + iLeftS2 / dSignalUnit_mspl
 
                 'Звук 2 (delay Sound)
                 LabelWidth(lblSndDel2, .nudSndDelFrom2, .nudSndDelTo2, dSignalUnit_mspl)
@@ -186,7 +186,7 @@ Public Class frmSignal
             lblBetweenSnd.Visible = .chkSound1.Checked And .chkSound2.Checked
             If lblBetweenSnd.Visible Then
                 ' This must run after both sound bars have been placed and sized.
-                LabelBeteewn(lblSndDur1, lblSndDur2, lblBetweenSnd, dSignalUnit_mspl)
+                LabelBetween(lblSndDur1, lblSndDur2, lblBetweenSnd, dSignalUnit_mspl)
             End If
 
         End With
@@ -208,15 +208,15 @@ Public Class frmSignal
 
             Else '2 параметр задан
 
-                Dim dWidthFrom_mcsec As Integer = nudFrom.Value * SEC_TO_MSEC 'микросекунд (/1000), до наименьшей величины разрешения экрана
-                Dim dWidthTo_mcsec As Integer = nudTo.Value * SEC_TO_MSEC 'микросекунд (/1000), до наименьшей величины разрешения экрана
+                Dim iWidthFrom_ms As Integer = nudFrom.Value * SEC_TO_MSEC 'миллисекунд, до наименьшей величины разрешения экрана
+                Dim iWidthTo_ms As Integer = nudTo.Value * SEC_TO_MSEC 'миллисекунд, до наименьшей величины разрешения экрана
 
-                .Width = (dWidthFrom_mcsec + dWidthTo_mcsec) / 2 / dSignalUnit_mspl
+                .Width = (iWidthFrom_ms + iWidthTo_ms) / 2 / dSignalUnit_mspl
 
-                If dWidthFrom_mcsec = dWidthTo_mcsec Then
-                    .Text = Format(dWidthFrom_mcsec * MSEC_TO_SEC, "0.00")
+                If iWidthFrom_ms = iWidthTo_ms Then
+                    .Text = Format(iWidthFrom_ms * MSEC_TO_SEC, "0.00")
                 Else
-                    .Text = Format(dWidthFrom_mcsec * MSEC_TO_SEC, "0.00") & "..." & Format(dWidthTo_mcsec * MSEC_TO_SEC, "0.00")
+                    .Text = Format(iWidthFrom_ms * MSEC_TO_SEC, "0.00") & "..." & Format(iWidthTo_ms * MSEC_TO_SEC, "0.00")
                 End If
 
             End If
@@ -225,10 +225,10 @@ Public Class frmSignal
         End With
     End Sub
 
-    Private Sub LabelBeteewn(ByVal lblDur1 As Windows.Forms.Label, ByVal lblDur2 As Windows.Forms.Label, ByVal lblBetween As Windows.Forms.Label, ByVal dSignalUnit_mspl As Decimal)
+    Private Sub LabelBetween(ByVal lblDur1 As Windows.Forms.Label, ByVal lblDur2 As Windows.Forms.Label, ByVal lblBetween As Windows.Forms.Label, ByVal dSignalUnit_mspl As Decimal)
         With lblBetween
             ' The gap is measured in pixels and converted back, so its text is rounded to the
-            ' pixel grid. For example, 50 px × 4777 × 0.001 ≈ 238.85 ms. Overlapping bars collapse
+            ' pixel grid. For example, 50 px × 4.777 ms × 0.001 ≈ 0.24 s. Overlapping bars collapse
             ' the gap to 1 px.
             If (lblDur1.Left + lblDur1.Width) <= lblDur2.Left Then
                 .Left = lblDur1.Left + lblDur1.Width

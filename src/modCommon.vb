@@ -75,10 +75,10 @@ Module modCommon
     Public Const SOUND_SER_DEF As String = "Drumroll"
     Public Const SOUND_END_DEF As String = "Otboi"
 
-    Public Const RIGHT_1_IPJ As String = "_right_1.jpg"
-    Public Const RIGHT_2_IPJ As String = "_right_2.jpg"
-    Public Const LEFT_1_IPJ As String = "_left_1.jpg"
-    Public Const LEFT_2_IPJ As String = "_left_2.jpg"
+    Public Const RIGHT_1_JPG As String = "_right_1.jpg"
+    Public Const RIGHT_2_JPG As String = "_right_2.jpg"
+    Public Const LEFT_1_JPG As String = "_left_1.jpg"
+    Public Const LEFT_2_JPG As String = "_left_2.jpg"
 
     Public Const MASK_ROW_0 As String = "*0"
     Public Const MASK_ROW_1 As String = "*1"

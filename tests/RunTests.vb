@@ -50,7 +50,7 @@ Public Class RunTests
                    Dim f = UI.Start(FAST.Replace("IntervalSilience=0,5", "IntervalSilience=1") & "SignalFlash=1" & vbCrLf & "SignalSize=" & vbCrLf &
                                     "ColorDelayTo1=0" & vbCrLf & "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,8" & vbCrLf &
                                     "SignalColor2=-65536" & vbCrLf & "[Settings]" & vbCrLf & "Sound1FileName=TestSound" & vbCrLf)
-                   f.mnuhowSignal.PerformClick()
+                   f.mnuShowSignal.PerformClick()
                    UI.Pump(500)
                    Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
                    IO.File.Delete(UI.RAW)
@@ -73,7 +73,7 @@ Public Class RunTests
         UI.Run(Sub()
                    Dim f = UI.Start(FAST.Replace("IntervalSilience=0,5", "IntervalSilience=1") & "ColorDelayTo1=0" & vbCrLf & "ColorDurationTo1=0,9" & vbCrLf &
                                     "ColorSignal2=1" & vbCrLf & "ColorDelayTo2=0,1" & vbCrLf & "SoundSignal1=" & vbCrLf)
-                   f.mnuhowSignal.PerformClick()
+                   f.mnuShowSignal.PerformClick()
                    UI.Pump(500) ' the window manager places the window; its resize redraws the scale
                    Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
                    f.cmdStart.PerformClick()

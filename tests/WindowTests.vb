@@ -30,7 +30,7 @@ Public Class WindowTests
     Sub SignalWindow_OpensToScaleAndClosesOnSecondClick()
         UI.Run(Sub()
                    Dim f = UI.Start()
-                   f.mnuhowSignal.PerformClick()
+                   f.mnuShowSignal.PerformClick()
                    Dim s = Global.LanneRa.My.MyProject.Forms.frmSignal
                    Assert.True(s.Visible)
                    ' Delay 0.5 s of a 2 s signal (1 s silence + 1 s signal): a quarter of the scale.
@@ -40,12 +40,12 @@ Public Class WindowTests
                    Assert.Equal(1, s.lblClrDel2.Width)
                    s.Width += 200
                    Assert.InRange(s.lblClrDel1.Width, s.lblSignalVar.Width \ 4 - 1, s.lblSignalVar.Width \ 4 + 1)
-                   f.mnuhowSignal.PerformClick()
+                   f.mnuShowSignal.PerformClick()
                    Assert.False(s.Visible)
                    ' Live during a run: the signal bar shows the interval just drawn, not the 1.5 s of the scale.
                    f.Close()
                    f = UI.Start(RunTests.FAST.Replace("IntervalSignal=0", "IntervalSignal=1"))
-                   f.mnuhowSignal.PerformClick()
+                   f.mnuShowSignal.PerformClick()
                    s = Global.LanneRa.My.MyProject.Forms.frmSignal
                    Assert.Equal("1,50", s.lblSignal.Text)
                    f.cmdStart.PerformClick()
