@@ -23,11 +23,11 @@ Partial Public Class frmMain
         If s1.Length > 0 Then s1 &= S1_MIN
         Dim s2 As String = dSec.ToString & S1_SEC
         If Not cmdStart.Text.Equals(CMD_START) Then
-            ' This local shadows the field, so the status line shows the gap of the following
-            ' column without moving the field; at the upper bound the current column is used.
-            Dim miNextSignal As Integer = Me.miNextSignal
-            If Me.miNextSignal < miArrIntervals.GetUpperBound(1) Then miNextSignal += 1
-            lblStatus.Text = NEXT_SIGNAL_S1 & (miArrIntervals(I_INTERVAL, miNextSignal) * MSEC_TO_SEC).ToString & S1_SEC
+            ' The status line shows the gap of the following column without moving the field; at
+            ' the upper bound the current column is used.
+            Dim iNextSignal As Integer = miNextSignal
+            If miNextSignal < miArrIntervals.GetUpperBound(1) Then iNextSignal += 1
+            lblStatus.Text = NEXT_SIGNAL_S1 & (miArrIntervals(I_INTERVAL, iNextSignal) * MSEC_TO_SEC).ToString & S1_SEC
         End If
         ' The first true case wins: under a minute shows only seconds, an exact minute count shows
         ' only minutes, e.g. 60 s gives "1 мин".
@@ -112,9 +112,6 @@ Partial Public Class frmMain
     End Sub
 #Region "START"
 
-#Region "INTERVALS"
-#End Region
-
     Private Function CountFromTo(nudFrom As NumericUpDown, nudTo As NumericUpDown,
                                  Optional ByVal btnLER As Button = Nothing) As Decimal
         ' Rnd() lies in [0, 1), so the random result runs from the smaller of the two values up
@@ -172,39 +169,35 @@ Partial Public Class frmMain
             Case rbMinutes.Checked
 
                 iIntervalMin = dIntervalPause
-                With Me
-                    iTotal_ms = 0
+                If bIntervalChange Then
+                    iTotal_ms = miArrIntervals(I_TIME, miNextSignal)
+                Else
+                    ' Minutes to milliseconds: 5 min gives 300000.
+                    iTotal_ms = CountFromTo(nudMinutesFrom, nudMinutesTo, btnMinutesLER) * MIN_TO_MSEC 'объём
+                End If
 
-                    If bIntervalChange Then
-                        iTotal_ms = miArrIntervals(I_TIME, miNextSignal)
-                    Else
-                        ' Minutes to milliseconds: 5 min gives 300000.
-                        iTotal_ms = CountFromTo(nudMinutesFrom, nudMinutesTo, btnMinutesLER) * MIN_TO_MSEC 'объём
+                ' The pause is the shortest possible gap, so total divided by pause bounds the
+                ' column count: 300000 ms with a 2 s pause gives 150. The pause must be above
+                ' zero.
+                iLastSignal = iTotal_ms / iIntervalMin
+                ReDim miArrIntervals(I_INTERVAL, iLastSignal)
+                miArrIntervals(I_INTERVAL, 0) = 0
+                miArrIntervals(I_TIME, 0) = 0
+                ' Kept when no column passes the total, e.g. with no signal time every gap is the pause.
+                miNextSignal = iLastSignal
+                For I = 1 To iLastSignal
+                    miArrIntervals(I_INTERVAL, I) = dIntervalPause +
+                        dIntervalSignal * Rnd()
+                    miArrIntervals(I_TIME, I) = miArrIntervals(I_TIME, I - 1) + miArrIntervals(I_INTERVAL, I)
+                    ' The first column past the total is dropped, and the kept last column is
+                    ' set to exactly the total before the array shrinks.
+                    If miArrIntervals(I_TIME, I) > iTotal_ms Then
+                        miNextSignal = I - 1
+                        miArrIntervals(I_TIME, miNextSignal) = iTotal_ms
+                        ReDim Preserve miArrIntervals(I_INTERVAL, miNextSignal)
+                        Exit For
                     End If
-
-                    ' The pause is the shortest possible gap, so total divided by pause bounds the
-                    ' column count: 300000 ms with a 2 s pause gives 150. The pause must be above
-                    ' zero.
-                    iLastSignal = iTotal_ms / iIntervalMin
-                    ReDim miArrIntervals(I_INTERVAL, iLastSignal)
-                    miArrIntervals(I_INTERVAL, 0) = 0
-                    miArrIntervals(I_TIME, 0) = 0
-                    ' Kept when no column passes the total, e.g. with no signal time every gap is the pause.
-                    miNextSignal = iLastSignal
-                    For I = 1 To iLastSignal
-                        miArrIntervals(I_INTERVAL, I) = dIntervalPause +
-                            dIntervalSignal * Rnd()
-                        miArrIntervals(I_TIME, I) = miArrIntervals(I_TIME, I - 1) + miArrIntervals(I_INTERVAL, I)
-                        ' The first column past the total is dropped, and the kept last column is
-                        ' set to exactly the total before the array shrinks.
-                        If miArrIntervals(I_TIME, I) > iTotal_ms Then
-                            miNextSignal = I - 1
-                            miArrIntervals(I_TIME, miNextSignal) = iTotal_ms
-                            ReDim Preserve miArrIntervals(I_INTERVAL, miNextSignal)
-                            Exit For
-                        End If
-                    Next
-                End With
+                Next
         End Select
 
         RemainTexts()

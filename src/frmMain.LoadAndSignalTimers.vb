@@ -210,9 +210,6 @@ Partial Public Class frmMain
         FillingIntervals(False)
         lblStatus.Text = ""
         mbLoad = False
-        Try
-        Catch ex As Exception
-        End Try
     End Sub
 
     ''' <summary>

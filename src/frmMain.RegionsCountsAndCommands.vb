@@ -591,7 +591,7 @@ Partial Public Class frmMain
 
         Dim bLastSeries As Boolean = False
 
-        Dim clrRemain As Drawing.Color = New Drawing.Color()
+        Dim clrRemain As Drawing.Color
         With lblRemainSeries
             .Text = RemainSeriesText()
             ' The last series is detected by comparing the displayed text with LAST_SERIES and is

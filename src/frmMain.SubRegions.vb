@@ -108,8 +108,7 @@ Partial Public Class frmMain
 
                     Case RANDOM
                         ' Случайный интервал
-                        Dim iSing As Boolean = True
-                        Select Case iSing
+                        Select Case True
                             Case nudValue.Value > nudEndValue.Value
                                 ' The draw lies between the smaller and the larger bound,
                                 ' whichever field holds which. Equal bounds match neither case and

@@ -250,12 +250,11 @@ Partial Public Class frmMain
     ''' </summary>
     Private miArrIntervals(,) As Integer = Nothing
     ''' <summary>
-    ''' These are fields, not Const, so they can be reassigned at run time. The three values have to
-    ''' stay distinct for anything that tells them apart.
+    ''' Row indices of miArrIntervals.
     ''' </summary>
-    Private I_TIME As Integer = 0
-    Private I_DURATION As Integer = 1
-    Private I_INTERVAL As Integer = 2
+    Private Const I_TIME As Integer = 0
+    Private Const I_DURATION As Integer = 1
+    Private Const I_INTERVAL As Integer = 2
     Private msAppName As String = ""
     Private msAppPath As String = ""
     ''' <summary>

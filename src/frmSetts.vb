@@ -67,19 +67,19 @@ Public Class frmSetts
     End Sub
 
     Private Sub cmdActSnd1Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSnd1Play.Click
-        If SoundPlay(btnSound1.Tag) Then Exit Sub
+        SoundPlay(btnSound1.Tag)
     End Sub
 
     Private Sub cmdActSnd2Play_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSnd2Play.Click
-        If SoundPlay(btnSound2.Tag) Then Exit Sub
+        SoundPlay(btnSound2.Tag)
     End Sub
 
     Private Sub cmdActSndSerPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSndSerPlay.Click
-        If SoundPlay(btnSoundSer.Tag) Then Exit Sub
+        SoundPlay(btnSoundSer.Tag)
     End Sub
 
     Private Sub cmdActSndEndPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActSndEndPlay.Click
-        If SoundPlay(btnSoundEnd.Tag) Then Exit Sub
+        SoundPlay(btnSoundEnd.Tag)
     End Sub
 
     ''' <summary>

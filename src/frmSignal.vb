@@ -46,8 +46,6 @@ Public Class frmSignal
     End Sub
 
     Sub FormSignalInitialise()
-        Dim SignalUnit_4spl As Integer = 0
-
         With frmMain
 
             'Рассчитываем значения в миллисекундах
