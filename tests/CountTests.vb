@@ -80,7 +80,8 @@ Public Class CountTests
                    Assert.Equal(10.6D, count())
                    f.btnSignalsLER.PerformClick()
                    For i = 1 To 20
-                       Assert.InRange(count(), 9D, 12.99D)
+                       Dim c = count()
+                       Assert.True(c >= 9D AndAlso c < 13D, c.ToString())
                    Next
                    f.btnSignalsLER.PerformClick()
                    Assert.Equal(13D, count())
